@@ -10,7 +10,7 @@ Partial Public Class Listenassistent
     ''' This starts False, so the standard menu is restored only once something sets it to True.
     ''' </summary>
     Private _StandardMenuWiederHerstellen As Boolean = False    'True wenn Standardmenü nach welchem Ereignis auch immer wieder hergestellt werden soll
-    Private ReadOnly _ALLSkin As String = "Dorrinex"
+    Private _ALLSkin As String = "Dorrinex"
 
     ''' <summary>
     ''' Unlike most items here, these two are Private, so only this class can reach them.

@@ -218,12 +218,16 @@ Partial Public Class Listenassistent
         Else
             bbiNumLock.Down = False
         End If
-        ' IsKeyLocked reports the toggle state of Insert, not whether it is held down.
-        If Control.IsKeyLocked(Keys.Insert) Then
-            bbiInsert.Down = True
-        Else
-            bbiInsert.Down = False
-        End If
+        ' IsKeyLocked reports the toggle state of Insert, not whether it is held down. A runtime
+        ' that cannot tell throws NotSupportedException, and the indicator then stays up.
+        Try
+            If Control.IsKeyLocked(Keys.Insert) Then
+                bbiInsert.Down = True
+            Else
+                bbiInsert.Down = False
+            End If
+        Catch ex As NotSupportedException
+        End Try
     End Sub
 
 #End Region
