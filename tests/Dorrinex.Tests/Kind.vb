@@ -1,0 +1,172 @@
+Imports System.Reflection
+Imports Dorrinex.Base.HW.Allgemein.Fehlerverwaltung
+Imports Dorrinex.StandIn
+
+''' <summary>
+''' The child process of a test: runs one scenario (a Shared Sub of a test class, named in the
+''' first argument) and logs every window the program shows. Handlers registered with Bei answer
+''' the windows whose title they name; messages and plain stand-in dialogs are confirmed.
+''' </summary>
+Public Module Kind
+
+    Private ReadOnly _gesehen As New HashSet(Of Form)
+    Private ReadOnly _handler As New List(Of KeyValuePair(Of String, Action(Of Form)))
+    Private _imTray As Action(Of NotifyIcon)
+    Private WithEvents _uhr As New Timer With {.Interval = 50}
+
+    ''' <summary>Answers for the next Ja/Nein messages, by button name; empty: the default button.</summary>
+    Public ReadOnly Antworten As New Queue(Of String)
+
+    Public Sub Main(args As String())
+        Dim i = args(0).LastIndexOf("."c)
+        Console.OutputEncoding = New Text.UTF8Encoding(False)
+        _uhr.Start()
+        Try
+            GetType(Kind).Assembly.GetType(args(0).Substring(0, i)).GetMethod(args(0).Substring(i + 1)).Invoke(Nothing, Nothing)
+            Melde("SZENARIO-ENDE")
+            Environment.Exit(0)
+        Catch ex As Exception
+            Melde("FEHLER: " & ex.ToString())
+            Environment.Exit(1)
+        End Try
+    End Sub
+
+    Public Sub Melde(zeile As String)
+        Console.WriteLine(zeile)
+        Console.Out.Flush()
+    End Sub
+
+    ''' <summary>Runs the action once on the next window whose title contains the text.</summary>
+    Public Sub Bei(titel As String, aktion As Action(Of Form))
+        _handler.Add(New KeyValuePair(Of String, Action(Of Form))(titel, aktion))
+    End Sub
+
+    ''' <summary>Runs the action once the program runs as a tray program, on its tray icon.</summary>
+    Public Sub ImTray(aktion As Action(Of NotifyIcon))
+        _imTray = aktion
+    End Sub
+
+    ''' <summary>The ApplicationContext that Application.Run runs (read from Mono's Windows Forms).</summary>
+    Public Function Kontext() As ApplicationContext
+        Dim thread = GetType(Application).GetNestedType("MWFThread", BindingFlags.NonPublic)
+        Dim threads = CType(thread.GetField("threads", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing), Hashtable)
+        Return threads.Values.Cast(Of Object)().Select(Function(t) CType(Privat(t, "context"), ApplicationContext)).FirstOrDefault(Function(c) c IsNot Nothing)
+    End Function
+
+    ''' <summary>Clicks the entry of the tray icon's menu.</summary>
+    Public Sub TrayKlick(icon As NotifyIcon, eintrag As String)
+        icon.ContextMenuStrip.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = eintrag).PerformClick()
+    End Sub
+
+    Private Sub Uhr_Tick(sender As Object, e As EventArgs) Handles _uhr.Tick
+        Try
+            Dim kontext = If(_imTray Is Nothing, Nothing, Kind.Kontext())
+            Dim icon = If(kontext Is Nothing, Nothing, kontext.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).
+                Where(Function(f) f.FieldType Is GetType(NotifyIcon)).Select(Function(f) CType(f.GetValue(kontext), NotifyIcon)).FirstOrDefault())
+            If icon IsNot Nothing Then
+                Dim aktion = _imTray
+                _imTray = Nothing
+                Melde("TRAY " & icon.Text & " sichtbar " & icon.Visible)
+                Spaeter(Sub() aktion(icon))
+            End If
+            For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                If Not f.Visible OrElse Not _gesehen.Add(f) Then Continue For
+                Melde("FENSTER " & f.Text & ": " & Texte(f))
+                Dim h = _handler.FirstOrDefault(Function(x) f.Text.Contains(x.Key))
+                If h.Value IsNot Nothing Then
+                    _handler.Remove(h)
+                    Spaeter(Sub() h.Value.Invoke(f))
+                ElseIf f.Modal AndAlso (TypeOf f Is Meldungsdialog OrElse TypeOf f Is StandInFenster) Then
+                    Dim knopf = If(Antworten.Count > 0, f.Controls(Antworten.Dequeue()), CType(f.AcceptButton, Control))
+                    CType(knopf, Button).PerformClick()
+                ElseIf f.Modal AndAlso f.GetType().Name = "MessageBoxForm" Then
+                    f.Close()
+                End If
+            Next
+        Catch ex As Exception
+            Melde("FEHLER: " & ex.ToString())
+            Environment.Exit(1)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs the action from the message loop, after the timer's tick: Mono's timer does not tick
+    ''' again while its tick runs, so a dialog the action opens could not be answered from there.
+    ''' </summary>
+    Private Sub Spaeter(aktion As Action)
+        Threading.SynchronizationContext.Current.Post(Sub(z)
+                                                          Try
+                                                              aktion()
+                                                          Catch ex As Exception
+                                                              Melde("FEHLER: " & ex.ToString())
+                                                              Environment.Exit(1)
+                                                          End Try
+                                                      End Sub, Nothing)
+    End Sub
+
+    ''' <summary>The texts a window shows: its labels and text boxes, or a message box's text.</summary>
+    Public Function Texte(f As Control) As String
+        Dim meldung = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        If meldung IsNot Nothing Then Return CStr(meldung.GetValue(f))
+        Return String.Join(" | ", Alle(f).Where(Function(c) TypeOf c Is Label OrElse TypeOf c Is TextBox).Select(Function(c) c.Text))
+    End Function
+
+    Public Function Alle(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(k) {k}.Concat(Alle(k)))
+    End Function
+
+    ''' <summary>The control of that name in the window.</summary>
+    Public Function Feld(f As Control, name As String) As Control
+        Return f.Controls.Find(name, True).First()
+    End Function
+
+    ''' <summary>Fills the login dialog and confirms it.</summary>
+    Public Sub Anmelden(f As Form, benutzer As String, passwort As String, Optional server As String = Nothing, Optional datenbank As String = Nothing)
+        Feld(f, "Benutzer").Text = benutzer
+        Feld(f, "Passwort").Text = passwort
+        If server IsNot Nothing Then Feld(f, "Server").Text = server
+        If datenbank IsNot Nothing Then Feld(f, "Datenbank").Text = datenbank
+        CType(Feld(f, "OK"), Button).PerformClick()
+    End Sub
+
+    ''' <summary>Chooses the folder in Mono's folder dialog and confirms it.</summary>
+    Public Sub Ordnerwahl(f As Form, ordner As String)
+        Dim dialog = Privat(f, "owner")
+        dialog.GetType().GetField("selectedPath", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(dialog, ordner)
+        CType(Privat(dialog, "okButton"), Button).PerformClick()
+    End Sub
+
+    ''' <summary>Ends the child here, as a user closing the program would.</summary>
+    Public Sub Schluss()
+        Melde("SCHLUSS")
+        Environment.Exit(0)
+    End Sub
+
+    ''' <summary>A parameter the test hands the scenario (environment variable TEST_name).</summary>
+    Public Function Parameter(name As String) As String
+        Return Environment.GetEnvironmentVariable("TEST_" & name)
+    End Function
+
+    ''' <summary>Changes the sample database of this program folder.</summary>
+    Public Sub Datenbank(aenderung As Action(Of XElement))
+        Dim datei = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Daten", "HW.xml")
+        Dim db = XElement.Load(datei)
+        aenderung(db)
+        db.Save(datei)
+    End Sub
+
+    ''' <summary>Lets the program work for a while (timers, layout).</summary>
+    Public Sub Warte(millisekunden As Integer)
+        Dim ende = Date.Now.AddMilliseconds(millisekunden)
+        While Date.Now < ende
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    ''' <summary>The private field of an object, for what a user reaches only on screen (tray menus).</summary>
+    Public Function Privat(objekt As Object, name As String) As Object
+        Return objekt.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(objekt)
+    End Function
+
+End Module
