@@ -101,11 +101,7 @@ Namespace Dorrinex.Framework.Windows.MFCUIBase
                 FehlerAuswertung("", Nothing, ADErrorType.Benutzerinformation, "Die Hilfedatei " & HelpNamespaceXml & " wurde nicht gefunden.")
                 Return
             End If
-            Using f As New Form With {.Text = "Hilfe - " & HelpNamespaceXml, .ClientSize = New Size(600, 400), .StartPosition = FormStartPosition.CenterScreen}
-                f.Controls.Add(New TextBox With {.Name = "Hilfetext", .Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both,
-                                                 .Dock = DockStyle.Fill, .Text = File.ReadAllText(datei)})
-                f.ShowDialog(fenster)
-            End Using
+            StandInFenster.Zeige("Hilfe - " & HelpNamespaceXml, File.ReadAllText(datei))
         End Sub
     End Class
 
