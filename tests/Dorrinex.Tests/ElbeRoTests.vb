@@ -51,7 +51,7 @@ Public Class ElbeRoTests
         Speichere(Parameter("SERVER"), Parameter("DATENBANK"), Parameter("BENUTZER"), Parameter("PASSWORT"))
         ImTray(Sub(icon)
                    MeldeGespeichert()
-                   Bei("Auftragsüberwachung", Sub(f)
+                   Bei("DORRINEX-Mobile", Sub(f)
                                                    MeldePopup(f)
                                                    CType(Feld(f, "CancelFormButton"), Button).PerformClick()
                                                End Sub)
@@ -68,7 +68,7 @@ Public Class ElbeRoTests
 
     Public Shared Sub Einstellungen()
         ImTray(Sub(icon)
-                   Bei("Auftragsüberwachung", Sub(f)
+                   Bei("DORRINEX-Mobile", Sub(f)
                                                    MeldePopup(f)
                                                    Feld(f, "TextBoxServer").Text = "localhost"
                                                    Feld(f, "TextBoxPasswort").Text = "geheim"

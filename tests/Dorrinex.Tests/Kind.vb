@@ -12,6 +12,8 @@ Public Module Kind
     Private ReadOnly _gesehen As New HashSet(Of Form)
     Private ReadOnly _handler As New List(Of KeyValuePair(Of String, Action(Of Form)))
     Private _imTray As Action(Of NotifyIcon)
+    ''' <summary>Handlers whose window is still loading (Load may pump messages with DoEvents).</summary>
+    Private ReadOnly _bereit As New List(Of Action)
     Private WithEvents _uhr As New Timer With {.Interval = 50}
 
     ''' <summary>Answers for the next Ja/Nein messages, by button name; empty: the default button.</summary>
@@ -36,7 +38,7 @@ Public Module Kind
         Console.Out.Flush()
     End Sub
 
-    ''' <summary>Runs the action once on the next window whose title contains the text.</summary>
+    ''' <summary>Runs the action once on the next window whose title starts with the text.</summary>
     Public Sub Bei(titel As String, aktion As Action(Of Form))
         _handler.Add(New KeyValuePair(Of String, Action(Of Form))(titel, aktion))
     End Sub
@@ -60,6 +62,10 @@ Public Module Kind
 
     Private Sub Uhr_Tick(sender As Object, e As EventArgs) Handles _uhr.Tick
         Try
+            If Not New StackTrace().GetFrames().Any(Function(r) r.GetMethod().Name = "OnLoad") Then
+                _bereit.ForEach(AddressOf Spaeter)
+                _bereit.Clear()
+            End If
             Dim kontext = If(_imTray Is Nothing, Nothing, Kind.Kontext())
             Dim icon = If(kontext Is Nothing, Nothing, kontext.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).
                 Where(Function(f) f.FieldType Is GetType(NotifyIcon)).Select(Function(f) CType(f.GetValue(kontext), NotifyIcon)).FirstOrDefault())
@@ -72,10 +78,10 @@ Public Module Kind
             For Each f In Application.OpenForms.Cast(Of Form)().ToList()
                 If Not f.Visible OrElse Not _gesehen.Add(f) Then Continue For
                 Melde("FENSTER " & f.Text & ": " & Texte(f))
-                Dim h = _handler.FirstOrDefault(Function(x) f.Text.Contains(x.Key))
+                Dim h = _handler.FirstOrDefault(Function(x) f.Text.StartsWith(x.Key))
                 If h.Value IsNot Nothing Then
                     _handler.Remove(h)
-                    Spaeter(Sub() h.Value.Invoke(f))
+                    _bereit.Add(Sub() h.Value.Invoke(f))
                 ElseIf f.Modal AndAlso (TypeOf f Is Meldungsdialog OrElse TypeOf f Is StandInFenster) Then
                     Dim knopf = If(Antworten.Count > 0, f.Controls(Antworten.Dequeue()), CType(f.AcceptButton, Control))
                     CType(knopf, Button).PerformClick()
@@ -118,6 +124,25 @@ Public Module Kind
     ''' <summary>The control of that name in the window.</summary>
     Public Function Feld(f As Control, name As String) As Control
         Return f.Controls.Find(name, True).First()
+    End Function
+
+    ''' <summary>The menu entries of a ribbon form (the DevExpress stand-in shows the ribbon as its main menu).</summary>
+    Public Function Eintraege(f As Form) As IEnumerable(Of ToolStripItem)
+        Return Eintraege(f.MainMenuStrip.Items)
+    End Function
+
+    Private Function Eintraege(items As ToolStripItemCollection) As IEnumerable(Of ToolStripItem)
+        Return items.Cast(Of ToolStripItem)().SelectMany(Function(i) {i}.Concat(If(TypeOf i Is ToolStripMenuItem, Eintraege(CType(i, ToolStripMenuItem).DropDownItems), Enumerable.Empty(Of ToolStripItem)())))
+    End Function
+
+    ''' <summary>Clicks the (first) menu entry of the item with that name, as a user does.</summary>
+    Public Sub Klick(f As Form, name As String)
+        Eintraege(f).First(Function(i) i.Name = name).PerformClick()
+    End Sub
+
+    ''' <summary>The text the status bar shows for the item with that name.</summary>
+    Public Function Status(f As Form, name As String) As String
+        Return f.Controls.OfType(Of StatusStrip)().First().Items(name).Text
     End Function
 
     ''' <summary>Fills the login dialog and confirms it.</summary>

@@ -34,8 +34,8 @@ Public Class Programmordner
             Dim ausgabe = p.StandardOutput.ReadToEndAsync()
             Dim fehler = p.StandardError.ReadToEndAsync()
             If Not p.WaitForExit(90000) Then p.Kill()
-            p.WaitForExit()
-            Return New Ergebnis With {.Code = p.ExitCode, .Ausgabe = ausgabe.Result & fehler.Result}
+            Threading.Tasks.Task.WaitAll({ausgabe, fehler}, 5000)
+            Return New Ergebnis With {.Code = p.ExitCode, .Ausgabe = If(ausgabe.IsCompleted, ausgabe.Result, "") & If(fehler.IsCompleted, fehler.Result, "")}
         End Using
     End Function
 
