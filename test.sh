@@ -5,7 +5,7 @@ set -euo pipefail
 cd "$(dirname "$0")"
 sudo=""; [ "$(id -u)" = 0 ] || sudo=sudo
 missing=""
-for p in mono-complete xvfb xauth cups; do dpkg -s "$p" >/dev/null 2>&1 || missing="$missing $p"; done
+for p in mono-complete xvfb xauth libxtst6 cups; do dpkg -s "$p" >/dev/null 2>&1 || missing="$missing $p"; done
 if [ -n "$missing" ]; then
   $sudo apt-get update -q
   DEBIAN_FRONTEND=noninteractive $sudo apt-get install -y -q $missing

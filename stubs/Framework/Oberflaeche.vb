@@ -14,6 +14,9 @@ Namespace Dorrinex.Framework.Windows.MFCUIBase
 
         Private Const cPrefix As String = "dorrinex-net://App/Dorrinex/Handwerk/"
 
+        ''' <summary>The view last opened, with or without the focus (Mono empties the focus's ActiveControl while the window is inactive).</summary>
+        Public Shadows Property ActiveControl As Control
+
         Public Sub NavigateTo(link As String)
             Dim frage = link.IndexOf("?"c)
             Dim raute = link.IndexOf("#"c)
@@ -84,13 +87,18 @@ Namespace Dorrinex.Framework.Windows.MFCUIBase
         Public Property DefaultHelpString As String = ""
         Public Property HelpNamespaceXml As String = ""
 
-        ''' <summary>With True, F1 on the control shows the help.</summary>
+        ''' <summary>
+        ''' With True, F1 on the control (on a form: also on its controls) shows the help. Mono
+        ''' raises no HelpRequested for F1, so the key is taken from KeyDown.
+        ''' </summary>
         Public Sub SetShowHelp(control As Control, anzeigen As Boolean)
-            RemoveHandler control.HelpRequested, AddressOf Hilfe
-            If anzeigen Then AddHandler control.HelpRequested, AddressOf Hilfe
+            RemoveHandler control.KeyDown, AddressOf Taste
+            If anzeigen Then AddHandler control.KeyDown, AddressOf Taste
+            If anzeigen AndAlso TypeOf control Is Form Then CType(control, Form).KeyPreview = True
         End Sub
 
-        Private Sub Hilfe(sender As Object, e As HelpEventArgs)
+        Private Sub Taste(sender As Object, e As KeyEventArgs)
+            If e.KeyCode <> Keys.F1 Then Return
             e.Handled = True
             ShowHelpManually(CType(sender, Control).FindForm())
         End Sub
