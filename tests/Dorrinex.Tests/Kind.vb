@@ -189,6 +189,49 @@ Public Module Kind
         End While
     End Sub
 
+    Private Declare Function XOpenDisplay Lib "libX11" (name As IntPtr) As IntPtr
+    Private Declare Function XInternAtom Lib "libX11" (anzeige As IntPtr, name As String, nurVorhandene As Boolean) As IntPtr
+    Private Declare Function XDefaultRootWindow Lib "libX11" (anzeige As IntPtr) As IntPtr
+    Private Declare Function XChangeProperty Lib "libX11" (anzeige As IntPtr, fenster As IntPtr, eigenschaft As IntPtr, typ As IntPtr, format As Integer, modus As Integer, ByRef wert As IntPtr, anzahl As Integer) As Integer
+    Private Declare Function XCloseDisplay Lib "libX11" (anzeige As IntPtr) As Integer
+
+    ''' <summary>
+    ''' Makes the window the active one, as a window manager does when the user clicks it: Xvfb has
+    ''' none, so Mono knows no active window (Form.ActiveForm is Nothing) and drops what SendKeys
+    ''' sends. Like a window manager, this names the window in the root's _NET_ACTIVE_WINDOW.
+    ''' </summary>
+    Public Sub Aktiviere(f As Form)
+        Dim hwnd = GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd").GetMethod("ObjectFromHandle").Invoke(Nothing, {f.Handle})
+        Dim anzeige = XOpenDisplay(IntPtr.Zero)
+        XChangeProperty(anzeige, XDefaultRootWindow(anzeige), XInternAtom(anzeige, "_NET_ACTIVE_WINDOW", False), New IntPtr(33), 32, 0, CType(Privat(hwnd, "whole_window"), IntPtr), 1)
+        XCloseDisplay(anzeige)
+        Dim ende = Date.Now.AddSeconds(5)
+        While Form.ActiveForm IsNot f AndAlso Date.Now < ende
+            Warte(50)
+        End While
+    End Sub
+
+    Private Declare Function XKeysymToKeycode Lib "libX11" (anzeige As IntPtr, keysym As IntPtr) As Integer
+    Private Declare Function XTestFakeKeyEvent Lib "libXtst.so.6" (anzeige As IntPtr, taste As Integer, gedrueckt As Boolean, verzoegerung As IntPtr) As Integer
+
+    ''' <summary>Presses F1 in the window as the X server delivers a key (Mono's SendKeys sends F1 as P).</summary>
+    Public Sub DrueckeF1(f As Form)
+        Aktiviere(f)
+        Dim anzeige = XOpenDisplay(IntPtr.Zero)
+        Dim taste = XKeysymToKeycode(anzeige, New IntPtr(&HFFBE))
+        XTestFakeKeyEvent(anzeige, taste, True, IntPtr.Zero)
+        XTestFakeKeyEvent(anzeige, taste, False, IntPtr.Zero)
+        XCloseDisplay(anzeige)
+        Warte(500)
+    End Sub
+
+    ''' <summary>Types the keys (SendKeys' notation) into the active window, see Aktiviere.</summary>
+    Public Sub Tippe(f As Form, tasten As String)
+        Aktiviere(f)
+        SendKeys.SendWait(tasten)
+        Warte(300)
+    End Sub
+
     ''' <summary>The private field of an object, for what a user reaches only on screen (tray menus).</summary>
     Public Function Privat(objekt As Object, name As String) As Object
         Return objekt.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(objekt)
