@@ -8,7 +8,7 @@ missing=""
 for p in mono-complete xvfb xauth libxtst6 cups; do dpkg -s "$p" >/dev/null 2>&1 || missing="$missing $p"; done
 if [ -n "$missing" ]; then
   $sudo apt-get update -q
-  DEBIAN_FRONTEND=noninteractive $sudo apt-get install -y -q $missing
+  $sudo env DEBIAN_FRONTEND=noninteractive apt-get install -y -q $missing
 fi
 dotnet build Dorrinex.slnx
 bash drucker.sh
