@@ -47,14 +47,15 @@ Namespace Dorrinex.StandIn
             Return db.<Benutzer>.FirstOrDefault(Function(b) String.Equals(b.@Name, If(user, "").Trim(), StringComparison.OrdinalIgnoreCase))
         End Function
 
-        ''' <summary>True for every database file whose SQL login is the given one.</summary>
+        ''' <summary>True when the database (Nothing: none) has that SQL login.</summary>
+        Public Function HatSqlLogin(db As XElement, user As String, passwort As String) As Boolean
+            Return db IsNot Nothing AndAlso db.<SqlLogin>.@Benutzer = user AndAlso db.<SqlLogin>.@Passwort = passwort
+        End Function
+
+        ''' <summary>True when a database of this machine has that SQL login.</summary>
         Public Function IstSqlLogin(server As String, user As String, passwort As String) As Boolean
             If Not IstDieserRechner(server) OrElse Not Directory.Exists(Path.Combine(ProgrammOrdner(), "Daten")) Then Return False
-            For Each f In Directory.GetFiles(Path.Combine(ProgrammOrdner(), "Daten"), "*.xml")
-                Dim login = XElement.Load(f).<SqlLogin>.FirstOrDefault()
-                If login IsNot Nothing AndAlso login.@Benutzer = user AndAlso login.@Passwort = passwort Then Return True
-            Next
-            Return False
+            Return Directory.GetFiles(Path.Combine(ProgrammOrdner(), "Daten"), "*.xml").Any(Function(f) HatSqlLogin(XElement.Load(f), user, passwort))
         End Function
 
     End Module

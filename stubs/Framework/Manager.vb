@@ -76,8 +76,7 @@ Namespace Dorrinex.Base.Com.Allgemein.DatabaseUpdate
         ''' <summary>True when the database can be reached with the SQL login it gets.</summary>
         Public Function ConvertHW(initPfad As String, exedir As String, typ As String, datenbank As String, server As String,
                                   sqlUser As String, sqlPasswort As String, user As String) As Boolean
-            Dim db = Laden(server, datenbank)
-            If db IsNot Nothing AndAlso db.<SqlLogin>.@Benutzer = sqlUser AndAlso db.<SqlLogin>.@Passwort = sqlPasswort Then Return True
+            If HatSqlLogin(Laden(server, datenbank), sqlUser, sqlPasswort) Then Return True
             FehlerAuswertung(user, Nothing, ADErrorType.FehlerMeldung, "Die Datenbank " & datenbank & " auf " & server & " ist nicht erreichbar.")
             Return False
         End Function
