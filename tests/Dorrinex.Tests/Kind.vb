@@ -28,9 +28,14 @@ Public Module Kind
             Melde("SZENARIO-ENDE")
             Environment.Exit(0)
         Catch ex As Exception
-            Melde("FEHLER: " & ex.ToString())
-            Environment.Exit(1)
+            Abbruch(ex)
         End Try
+    End Sub
+
+    ''' <summary>Ends the child on a scenario's or handler's error.</summary>
+    Private Sub Abbruch(ex As Exception)
+        Melde("FEHLER: " & ex.ToString())
+        Environment.Exit(1)
     End Sub
 
     Public Sub Melde(zeile As String)
@@ -90,8 +95,7 @@ Public Module Kind
                 End If
             Next
         Catch ex As Exception
-            Melde("FEHLER: " & ex.ToString())
-            Environment.Exit(1)
+            Abbruch(ex)
         End Try
     End Sub
 
@@ -104,8 +108,7 @@ Public Module Kind
                                                           Try
                                                               aktion()
                                                           Catch ex As Exception
-                                                              Melde("FEHLER: " & ex.ToString())
-                                                              Environment.Exit(1)
+                                                              Abbruch(ex)
                                                           End Try
                                                       End Sub, Nothing)
     End Sub

@@ -43,8 +43,7 @@ namespace TerminReminder.Tests
 			}
 			catch (Exception ex)
 			{
-				Melde("FEHLER: " + ex);
-				Environment.Exit(1);
+				Abbruch(ex);
 			}
 		}
 
@@ -102,9 +101,15 @@ namespace TerminReminder.Tests
 			}
 			catch (Exception ex)
 			{
-				Melde("FEHLER: " + ex);
-				Environment.Exit(1);
+				Abbruch(ex);
 			}
+		}
+
+		/// <summary>Ends the child on a scenario's or handler's error.</summary>
+		static void Abbruch(Exception ex)
+		{
+			Melde("FEHLER: " + ex);
+			Environment.Exit(1);
 		}
 
 		/// <summary>
@@ -116,8 +121,7 @@ namespace TerminReminder.Tests
 			try { aktion(); }
 			catch (Exception ex)
 			{
-				Melde("FEHLER: " + ex);
-				Environment.Exit(1);
+				Abbruch(ex);
 			}
 		}, null);
 
