@@ -19,10 +19,11 @@ Namespace Dorrinex.Base.HW.Allgemein.Funktionen
     End Module
 
     Public Module Convert
-        ''' <summary>TT.MM.JJJJ to JJJJMMTT.</summary>
+        ''' <summary>TT.MM.JJJJ to JJJJMMTT: the parts between the dots in reverse order, so an empty date gives an empty one.</summary>
         Public Function DreheDatumTMJnachJMT(datumTMJ As String) As String
             Dim teile = datumTMJ.Split("."c)
-            Return teile(2) & teile(1) & teile(0)
+            Array.Reverse(teile)
+            Return String.Join("", teile)
         End Function
     End Module
 

@@ -248,7 +248,6 @@ Public Class ListenassistentTests
     End Sub
 
     Public Shared Sub Menuepunkt()
-        If Parameter("HILFE") IsNot Nothing Then File.WriteAllText("dorrinex_listenassistent.xml", Parameter("HILFE"))
         ' MEIER gets the program's right and a report folder, but stays outside the admin group.
         If Parameter("BENUTZER") = "MEIER" Then
             Datenbank(Sub(db)
@@ -435,12 +434,13 @@ Public Class ListenassistentTests
         End Using
     End Sub
 
-    ' Job 7 and the century rule.
+    ' Job 7, the century rule and the empty date.
     <Theory>
     <InlineData("miVerarbeitungsdatum", "01.02.41", "OK", "01.02.1941|19410201")>
     <InlineData("BarButtonItemVerarbeitungsdatum", "01.02.40", "OK", "01.02.2040|20400201")>
     <InlineData("BarButtonItemVerardat", "15.03.2024", "OK", "15.03.2024|20240315")>
     <InlineData("miVerarbeitungsdatum", "01.02.41", "Abbrechen", Nothing)>
+    <InlineData("miVerarbeitungsdatum", "", "OK", "|")>
     Public Sub Verarbeitungsdatum_bekommt_sein_Jahrhundert(punkt As String, eingabe As String, knopf As String, erwartet As String)
         Using p As New Programmordner
             Dim r = p.Lauf(AddressOf Verarbeitungsdatum, "TEST_PUNKT=" & punkt, "TEST_EINGABE=" & eingabe, "TEST_KNOPF=" & knopf)
@@ -502,8 +502,8 @@ Public Class ListenassistentTests
     <InlineData("F1")>
     Public Sub Hilfe_zeigt_die_Hilfedatei_des_Listenassistenten(punkt As String)
         Using p As New Programmordner
-            Assert.Matches("FENSTER Hilfe - dorrinex_listenassistent\.xml: [^\n]*\n<Hilfe>Listenassistent</Hilfe>",
-                           Ausgabe(p.Lauf(AddressOf Menuepunkt, "TEST_PUNKT=" & punkt, "TEST_HILFE=<Hilfe>Listenassistent</Hilfe>")))
+            Assert.Matches("FENSTER Hilfe - dorrinex_listenassistent\.xml: [^\n]*\n<\?xml[^\n]*\n<Hilfe>\n  <Programm>DORRINEX Listenassistent</Programm>",
+                           Ausgabe(p.Lauf(AddressOf Menuepunkt, "TEST_PUNKT=" & punkt)))
         End Using
     End Sub
 

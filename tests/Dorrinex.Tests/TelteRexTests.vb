@@ -62,7 +62,6 @@ Public Class TelteRexTests
         For Each zeile In If(Parameter("SETUP"), "").Split({";"c}, StringSplitOptions.RemoveEmptyEntries)
             SaveSetting("ADHandwerk 2000", "Setup", zeile.Split("="c)(0), zeile.Split("="c)(1))
         Next
-        If Parameter("HILFE") IsNot Nothing Then File.WriteAllText("DORRINEX_Handwerk_TelteRex.xml", Parameter("HILFE"))
         Starte(Sub(f)
                    Klick(f, Parameter("PUNKT"))
                    Warte(1500)
@@ -175,14 +174,11 @@ Public Class TelteRexTests
         End Using
     End Sub
 
-    <Theory>
-    <InlineData(Nothing, "Die Hilfedatei DORRINEX_Handwerk_TelteRex.xml wurde nicht gefunden.")>
-    <InlineData("<Hilfe>TelteRex</Hilfe>", "<Hilfe>TelteRex</Hilfe>")>
-    Public Sub Hilfe_zeigt_die_Hilfedatei_des_Programms(inhalt As String, erwartet As String)
+    <Fact>
+    Public Sub Hilfe_zeigt_die_Hilfedatei_des_Programms()
         Using p As New Programmordner
-            Dim umgebung = {"TEST_PUNKT=BarButtonItemHilfe"}
-            If inhalt IsNot Nothing Then umgebung = umgebung.Concat({"TEST_HILFE=" & inhalt}).ToArray()
-            Assert.Contains(erwartet, p.Lauf(AddressOf Menuepunkt, umgebung).Ausgabe)
+            Assert.Matches("FENSTER Hilfe - DORRINEX_Handwerk_TelteRex\.xml: [^\n]*\n<\?xml[^\n]*\n<Hilfe>\n  <Programm>TelteRex</Programm>",
+                           p.Lauf(AddressOf Menuepunkt, "TEST_PUNKT=BarButtonItemHilfe").Ausgabe.Replace(vbCr, ""))
         End Using
     End Sub
 
