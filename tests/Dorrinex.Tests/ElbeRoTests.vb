@@ -198,7 +198,7 @@ Public Class ElbeRoTests
             p.Lauf(AddressOf ErsterStart)
             Dim r = p.Lauf(AddressOf Einstellungen, "TEST_KNOPF=Abbrechen")
             Assert.Contains("GESPEICHERT (local)|HW|ADMIN|geheim|0|10", r.Ausgabe)
-            Assert.Contains("AUTOSTART " & vbLf, r.Ausgabe.Replace(vbCr, ""))
+            Assert.Contains("AUTOSTART " & vbLf, r.Ausgabe)
             Assert.Contains("EINSTELLUNGEN (local)|10|False", p.Lauf(AddressOf NaechsterStart).Ausgabe)
         End Using
     End Sub

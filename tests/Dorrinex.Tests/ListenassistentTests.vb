@@ -266,10 +266,6 @@ Public Class ListenassistentTests
 
 #End Region
 
-    Private Shared Function Ausgabe(r As Programmordner.Ergebnis) As String
-        Return r.Ausgabe.Replace(vbCr, "")
-    End Function
-
     ' Job 1: start, login, report folder, right dates, options, company data, main window.
     <Theory>
     <InlineData("00000000", False)>
@@ -294,7 +290,7 @@ Public Class ListenassistentTests
     Public Sub Abweisung_meldet_und_oeffnet_kein_Hauptfenster(benutzer As String, passwort As String, anmeldung As String, umgebung As String, meldung As String, bisZumEnde As Boolean)
         Using p As New Programmordner
             Dim r = p.Lauf(AddressOf Start, {"TEST_BENUTZER=" & benutzer, "TEST_PASSWORT=" & passwort, "TEST_ANMELDUNG=" & anmeldung, umgebung}.Where(Function(u) u <> "").ToArray())
-            Assert.Equal(If(meldung Is Nothing, {}, {meldung}), Regex.Matches(Ausgabe(r), "FENSTER ADHandwerk_Listenassistent: (.*)").
+            Assert.Equal(If(meldung Is Nothing, {}, {meldung}), Regex.Matches(r.Ausgabe, "FENSTER ADHandwerk_Listenassistent: (.*)").
                 Cast(Of Match)().Select(Function(m) m.Groups(1).Value))
             Assert.DoesNotContain("HAUPTFENSTER", r.Ausgabe)
             Assert.Equal(bisZumEnde, r.BisZumEnde)
@@ -308,7 +304,7 @@ Public Class ListenassistentTests
     <InlineData("False", "0", "(local).HW", False)>
     Public Sub Hauptfenster_zeigt_Status_Skins_und_Grafiken_nur_mit_SAB(artikelstamm As String, sab As String, datenbank As String, grafik As Boolean)
         Using p As New Programmordner
-            Dim r = Ausgabe(p.Lauf(AddressOf Hauptfenster, "TEST_ARTIKELSTAMM=" & artikelstamm, "TEST_SAB=" & sab))
+            Dim r = p.Lauf(AddressOf Hauptfenster, "TEST_ARTIKELSTAMM=" & artikelstamm, "TEST_SAB=" & sab).Ausgabe
             Assert.Matches("STATUS ADMIN\|" & Regex.Escape(datenbank) & "\|\d\d\.\d\d\.\d{4}\|\d\d\.\d\d\.\d\d\n", r)
             Assert.Contains("SKINS Office Blau,Office Grau,Office Schwarz,Dorrinex*" & vbLf, r)
             Assert.Contains("HEUTE False GRAFIK " & grafik, r)
@@ -320,7 +316,7 @@ Public Class ListenassistentTests
     Public Sub Menuelayout_wird_beim_Schliessen_geschrieben_und_beim_naechsten_Start_gelesen()
         Using p As New Programmordner
             p.Lauf(AddressOf Menuelayout, "TEST_SCHRITT=1")
-            Dim r = Ausgabe(p.Lauf(AddressOf Menuelayout, "TEST_SCHRITT=2"))
+            Dim r = p.Lauf(AddressOf Menuelayout, "TEST_SCHRITT=2").Ausgabe
             Assert.Contains("DATEIEN True,True,True", r)
             Assert.Contains("GELESEN Info|Über das Programm|5|6|Ctrl+I|True|2|Office Schwarz|Office Schwarz", r)
             Assert.Contains("LEISTE pmAppMenu,rbpStart,rbpVerwaltung,rbpAuswertungen,rbpStammdaten,rbpExtras,rbpAnsicht,misPaintStyle,miAdressenstamm,miHilfe" & vbLf, r)
@@ -336,7 +332,7 @@ Public Class ListenassistentTests
     <InlineData("", "Dorrinex")>
     Public Sub Skin_ausserhalb_der_Office_Familie_wird_Dorrinex(gespeichert As String, erwartet As String)
         Using p As New Programmordner
-            Assert.Contains("SKIN " & erwartet & "|" & erwartet & vbLf, Ausgabe(p.Lauf(AddressOf Skinregel, "TEST_SKIN=" & gespeichert)))
+            Assert.Contains("SKIN " & erwartet & "|" & erwartet & vbLf, p.Lauf(AddressOf Skinregel, "TEST_SKIN=" & gespeichert).Ausgabe)
         End Using
     End Sub
 
@@ -379,7 +375,7 @@ Public Class ListenassistentTests
             "miReparaturAuftrag: Belegbearbeitung - 1|BelegBearbeitung|110",
             "miLohnSchnellErfassung: Stundenerfassung - 1|LohnschnellErfassung|EParWert"}
         Using p As New Programmordner
-            Dim r = Ausgabe(p.Lauf(AddressOf Modulfenster, "TEST_PUNKTE=" & String.Join(",", erwartet.Select(Function(e) e.Substring(0, e.IndexOf(":"c))))))
+            Dim r = p.Lauf(AddressOf Modulfenster, "TEST_PUNKTE=" & String.Join(",", erwartet.Select(Function(e) e.Substring(0, e.IndexOf(":"c))))).Ausgabe
             For Each zeile In erwartet
                 Assert.Contains("MODUL " & zeile & vbLf, r)
             Next
@@ -394,7 +390,7 @@ Public Class ListenassistentTests
     <InlineData("1", "miRechnungsAusgangsListe", "miRechnungsEingangsListe", "Listenassistent Sichten - 1=1,Rechnungsausgangsliste / Fibu-Übergabe - 1=1 AKTIV Rechnungsausgangsliste / Fibu-Übergabe - 1")>
     Public Sub Fensterzahl_oeffnet_ein_weiteres_oder_aktiviert_das_offene(jeDialog As String, erstes As String, zweites As String, erwartet As String)
         Using p As New Programmordner
-            Assert.Contains("KINDER " & erwartet & vbLf, Ausgabe(p.Lauf(AddressOf Fensterzahl, "TEST_JEDIALOG=" & jeDialog, "TEST_ERSTES=" & erstes, "TEST_ZWEITES=" & zweites)))
+            Assert.Contains("KINDER " & erwartet & vbLf, p.Lauf(AddressOf Fensterzahl, "TEST_JEDIALOG=" & jeDialog, "TEST_ERSTES=" & erstes, "TEST_ZWEITES=" & zweites).Ausgabe)
         End Using
     End Sub
 
@@ -404,7 +400,7 @@ Public Class ListenassistentTests
     <InlineData("1", "False", "")>
     Public Sub Module_mit_Ansichtsrecht_oeffnen_nur_mit_dem_Recht(ohne As String, ergebnis As String, fenster As String)
         Using p As New Programmordner
-            Dim r = Ausgabe(p.Lauf(AddressOf Rechte, "TEST_OHNE=" & ohne))
+            Dim r = p.Lauf(AddressOf Rechte, "TEST_OHNE=" & ohne).Ausgabe
             Assert.Contains("RECHTE " & String.Join(",", {"Artikelstamm", "Personalstamm", "Belegverwaltung", "Belegbearbeitung", "Mareonverwaltung"}.Select(Function(m) m & "=" & ergebnis)), r)
             Assert.Contains("MODULE " & fenster & vbLf, r)
         End Using
@@ -417,7 +413,7 @@ Public Class ListenassistentTests
     Public Sub Modulfenster_aktivieren_verlassen_Tasten_und_Schliessen(sammelkorb As Boolean)
         Dim registriert = If(sammelkorb, "; im Sammelkorb registriert", "")
         Using p As New Programmordner
-            Dim r = Ausgabe(p.Lauf(AddressOf Modulfensterleben, "TEST_SAMMELKORB=" & sammelkorb))
+            Dim r = p.Lauf(AddressOf Modulfensterleben, "TEST_SAMMELKORB=" & sammelkorb).Ausgabe
             Assert.Contains("SICHTEN Modul: ListenAssistentSichten; Parameter: 1; deaktiviert" & registriert & "; aktiviert; Taste: A" & vbLf, r)
             Assert.Contains("FELDATTRIBUTE Modul: ListenAssistentFeldAttribute; Parameter: 1; deaktiviert" & registriert & vbLf, r)
             Assert.Contains("GESCHLOSSEN 1 GESPEICHERT True,True,True,True,True", r)
@@ -456,7 +452,7 @@ Public Class ListenassistentTests
     <InlineData("SimpleButtonOptionen", "FENSTER Optionen: ")>
     Public Sub Anwendungsmenue_oeffnet_seine_Dialoge(punkt As String, erwartet As String)
         Using p As New Programmordner
-            Assert.Matches(erwartet, Ausgabe(p.Lauf(AddressOf Menuepunkt, "TEST_PUNKT=" & punkt)))
+            Assert.Matches(erwartet, p.Lauf(AddressOf Menuepunkt, "TEST_PUNKT=" & punkt).Ausgabe)
         End Using
     End Sub
 
@@ -476,7 +472,7 @@ Public Class ListenassistentTests
     <Fact>
     Public Sub Fenster_anordnen_und_aus_der_Liste_aktivieren()
         Using p As New Programmordner
-            Dim r = Ausgabe(p.Lauf(AddressOf Fenster))
+            Dim r = p.Lauf(AddressOf Fenster).Ausgabe
             Assert.Contains("miBarMdiChildNebeneinander nebeneinander" & vbLf & "miBarMdiChildUntereinander untereinander" & vbLf & "miBarMdiChildUeberlappend versetzt" & vbLf, r)
             Assert.Contains("LISTE Listenassistent Sichten - 1,Listenassistent Feldattribute - 1 AKTIV Listenassistent Feldattribute - 1", r)
             Assert.Contains("AKTIV Listenassistent Sichten - 1" & vbLf, r)
@@ -503,7 +499,7 @@ Public Class ListenassistentTests
     Public Sub Hilfe_zeigt_die_Hilfedatei_des_Listenassistenten(punkt As String)
         Using p As New Programmordner
             Assert.Matches("FENSTER Hilfe - dorrinex_listenassistent\.xml: [^\n]*\n<\?xml[^\n]*\n<Hilfe>\n  <Programm>DORRINEX Listenassistent</Programm>",
-                           Ausgabe(p.Lauf(AddressOf Menuepunkt, "TEST_PUNKT=" & punkt)))
+                           p.Lauf(AddressOf Menuepunkt, "TEST_PUNKT=" & punkt).Ausgabe)
         End Using
     End Sub
 

@@ -19,7 +19,7 @@ Public Class Programmordner
         Directory.CreateDirectory(Path.Combine(Ordner, "home"))
     End Sub
 
-    ''' <summary>Runs the scenario in a child process; umgebung: "NAME=Wert" to set for it.</summary>
+    ''' <summary>Runs the scenario in a child process; umgebung: "NAME=Wert" to set for it. Its output has vbLf line ends.</summary>
     Public Function Lauf(szenario As Action, ParamArray umgebung As String()) As Ergebnis
         Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(Ordner, "Dorrinex.Tests.exe") & """ " &
                                         szenario.Method.DeclaringType.FullName & "." & szenario.Method.Name) With {
@@ -35,7 +35,7 @@ Public Class Programmordner
             Dim fehler = p.StandardError.ReadToEndAsync()
             If Not p.WaitForExit(90000) Then p.Kill()
             Threading.Tasks.Task.WaitAll({ausgabe, fehler}, 5000)
-            Return New Ergebnis With {.Code = p.ExitCode, .Ausgabe = If(ausgabe.IsCompleted, ausgabe.Result, "") & If(fehler.IsCompleted, fehler.Result, "")}
+            Return New Ergebnis With {.Code = p.ExitCode, .Ausgabe = (If(ausgabe.IsCompleted, ausgabe.Result, "") & If(fehler.IsCompleted, fehler.Result, "")).Replace(vbCr, "")}
         End Using
     End Function
 

@@ -91,7 +91,7 @@ Public Class TelteRexTests
             Assert.Contains("FENSTER Anmeldung DORRINEX TelteRex: Benutzer |  | Passwort |  | Server | (local) | Datenbank | HW", r.Ausgabe)
             Assert.Contains("HAUPTFENSTER True", r.Ausgabe)
             Assert.Matches("STATUS ADMIN\|\(local\)\.HW/HW\|\d\d\.\d\d\.\d{4}\|\d\d\.\d\d\.\d\d", r.Ausgabe)
-            Assert.Contains("SKINS Dorrinex,Office Blau,Office Grau,Office Schwarz" & vbLf, r.Ausgabe.Replace(vbCr, ""))
+            Assert.Contains("SKINS Dorrinex,Office Blau,Office Grau,Office Schwarz" & vbLf, r.Ausgabe)
             Assert.True(r.BisZumEnde, r.Ausgabe)
         End Using
     End Sub
@@ -112,7 +112,7 @@ Public Class TelteRexTests
     Public Sub Werkzeugfenster_oeffnen_jedes_nur_einmal()
         Using p As New Programmordner
             Dim r = p.Lauf(AddressOf Werkzeugfenster)
-            Assert.Contains("KINDER IniDial,Finanzamt,BelegeStammdatenLoeschenArchivieren,WiederherstellenBelege,FrmAktualisiereArtikel,FrmArtikelLager,GeloeschteArtikel,DBServicex,DiverseNacharbeiten,KorrigiereLL,MengenEKorr" & vbLf, r.Ausgabe.Replace(vbCr, ""))
+            Assert.Contains("KINDER IniDial,Finanzamt,BelegeStammdatenLoeschenArchivieren,WiederherstellenBelege,FrmAktualisiereArtikel,FrmArtikelLager,GeloeschteArtikel,DBServicex,DiverseNacharbeiten,KorrigiereLL,MengenEKorr" & vbLf, r.Ausgabe)
             Assert.Contains("APPOBJ DiverseNacharbeiten=True,KorrigiereLL=True", r.Ausgabe)
         End Using
     End Sub
@@ -121,7 +121,7 @@ Public Class TelteRexTests
     Public Sub Import_Stammdaten_schliesst_die_Schritte_und_beginnt_neu()
         Using p As New Programmordner
             Dim r = p.Lauf(AddressOf ImportStammdaten)
-            Assert.Contains("KINDER frmStep1" & vbLf, r.Ausgabe.Replace(vbCr, ""))
+            Assert.Contains("KINDER frmStep1" & vbLf, r.Ausgabe)
             Assert.Contains("NEU True True True", r.Ausgabe)
         End Using
     End Sub
@@ -163,14 +163,14 @@ Public Class TelteRexTests
         Using p As New Programmordner
             Dim r = p.Lauf(AddressOf Menuepunkt, "TEST_PUNKT=BarButtonItemSetupOP", "TEST_SETUP=" & setup,
                            "TEST_BENUTZER=" & benutzer, "TEST_PASSWORT=" & benutzer.ToLower().Replace("admin", "geheim"))
-            Assert.Contains(erwartet, r.Ausgabe.Replace(vbCr, ""))
+            Assert.Contains(erwartet, r.Ausgabe)
         End Using
     End Sub
 
     <Fact>
     Public Sub Skin_wird_aktiv_und_bekommt_den_Haken()
         Using p As New Programmordner
-            Assert.Contains("SKIN Office Grau HAKEN Office Grau" & vbLf, p.Lauf(AddressOf Skin).Ausgabe.Replace(vbCr, ""))
+            Assert.Contains("SKIN Office Grau HAKEN Office Grau" & vbLf, p.Lauf(AddressOf Skin).Ausgabe)
         End Using
     End Sub
 
@@ -178,7 +178,7 @@ Public Class TelteRexTests
     Public Sub Hilfe_zeigt_die_Hilfedatei_des_Programms()
         Using p As New Programmordner
             Assert.Matches("FENSTER Hilfe - DORRINEX_Handwerk_TelteRex\.xml: [^\n]*\n<\?xml[^\n]*\n<Hilfe>\n  <Programm>TelteRex</Programm>",
-                           p.Lauf(AddressOf Menuepunkt, "TEST_PUNKT=BarButtonItemHilfe").Ausgabe.Replace(vbCr, ""))
+                           p.Lauf(AddressOf Menuepunkt, "TEST_PUNKT=BarButtonItemHilfe").Ausgabe)
         End Using
     End Sub
 
