@@ -42,7 +42,7 @@ Public Module AufrufFTPLookUp
             OtherMethods._server = GetSetting(cAppNameHandwerk, "NotfallAuftrag", " Server", "")
             OtherMethods._datenbank = GetSetting(cAppNameHandwerk, "NotfallAuftrag", "Datenbank", "")
             OtherMethods._benutzer = GetSetting(cAppNameHandwerk, "NotfallAuftrag", "Benutzer", "")
-            OtherMethods._passwort = GetSetting(cAppNameHandwerk, "NotfallAuftrag", "Passwort", "")
+            OtherMethods._passwort = Entschluesselt(GetSetting(cAppNameHandwerk, "NotfallAuftrag", "Passwort", ""))
             Dim winStartstr As String = GetSetting(cAppNameHandwerk, "NotfallAuftrag", "WindowsStart", "0")
             ' Only an empty value or "0", after trimming, means False. Any other text, such as
             ' "1", gives True.
@@ -51,10 +51,6 @@ Public Module AufrufFTPLookUp
             Else
                 OtherMethods._winStart = True
             End If
-
-            ApplicationFactory.Create(Of AppOjects)()
-            AddHandler AppDomain.CurrentDomain.UnhandledException, AddressOf UnhandledException
-            AddHandler Application.ThreadException, AddressOf ThreadException
 
             Cursor.Current = Cursors.WaitCursor
 
@@ -128,7 +124,8 @@ Public Module AufrufFTPLookUp
 
                     Cursor.Current = Cursors.WaitCursor
                     ' From here on the password is the value returned by KennwortDecodiert,
-                    ' and this is the value that is later written to the saved settings.
+                    ' and this is the value that is later written, protected, to the saved
+                    ' settings.
                     AppObj.PasswordHW = AppObjekte.Benutzer.KennwortDecodiert(AppObj.User)
 
                     Functions.RechtemanagerObj = AppObjekte.RechteVerwaltung
@@ -189,7 +186,7 @@ Public Module AufrufFTPLookUp
                         Cursor.Current = Cursors.WaitCursor
                         ' The login is saved only after the connection, the user check and the
                         ' start right have all passed. Every failing branch saves empty values
-                        ' instead.
+                        ' instead and ends the program.
                         OtherMethods._benutzer = AppObj.User
                         OtherMethods._passwort = AppObj.PasswordHW
                         OtherMethods._server = AppObj.ServernameHW
@@ -198,6 +195,7 @@ Public Module AufrufFTPLookUp
                         Application.DoEvents()
                         Application.EnableVisualStyles()
                         Application.Run(New AppContext())
+                        Exit Sub
                     Else
                         FehlerAuswertung(AppObj.User, Nothing,
                                          ADErrorType.ADerrMsg,
@@ -208,6 +206,7 @@ Public Module AufrufFTPLookUp
                         OtherMethods._server = ""
                         OtherMethods._datenbank = ""
                         OtherMethods.SaveSettings()
+                        End
                     End If
                 Else
                     FehlerAuswertung(AppObj.User, Nothing, ADErrorType.ADerrMsg,
@@ -219,6 +218,7 @@ Public Module AufrufFTPLookUp
                     OtherMethods._server = ""
                     OtherMethods._datenbank = ""
                     OtherMethods.SaveSettings()
+                    End
                 End If
             Else
                 End
@@ -226,6 +226,7 @@ Public Module AufrufFTPLookUp
         Catch ex As Exception
             FehlerAuswertung("", ex)
             Cursor.Current = Cursors.Default
+            End
         End Try
 
         Application.EnableVisualStyles()
@@ -342,11 +343,13 @@ Public Module AufrufFTPLookUp
 
         ' Das Berichtsverzeichnis in die Registry schreiben
         Try
-            ' This runs after the lookup whether it succeeded or not, and it is skipped for
-            ' MitFernPlatz just like the reads and writes above.
+            ' This runs after the lookup whether it succeeded or not, writing its result (empty
+            ' after a failure), and it is skipped for MitFernPlatz just like the reads and writes
+            ' above.
             If MitFernPlatz = False Then
-                SaveSettingRegistry(cAppNameHandwerk, "STANDARD", DBPfad, TemplateDir, "", False)
+                SaveSettingRegistry(cAppNameHandwerk, "STANDARD", DBPfad, GetTemplateDB, "", False)
             End If
+            objDirChooser.Dispose()
             objDirChooser = Nothing
         Catch ex As Exception
         End Try

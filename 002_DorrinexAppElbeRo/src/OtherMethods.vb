@@ -1,8 +1,10 @@
+Imports System.Security.Cryptography
 Imports Microsoft.Win32
 
 ''' <summary>
 ''' The saved login and monitor settings. SaveSettings writes them to the same VB settings that
-''' Main reads ("ADHandwerk 2000", section "NotfallAuftrag"), so the next start finds them.
+''' Main reads ("ADHandwerk 2000", section "NotfallAuftrag"), so the next start finds them; the
+''' password protected for the user (DPAPI), as Entschluesselt reads it.
 ''' </summary>
 Public Module OtherMethods
 
@@ -26,7 +28,8 @@ Public Module OtherMethods
         SaveSetting(cAppNameHandwerk, cSection, " Server", _server)
         SaveSetting(cAppNameHandwerk, cSection, "Datenbank", _datenbank)
         SaveSetting(cAppNameHandwerk, cSection, "Benutzer", _benutzer)
-        SaveSetting(cAppNameHandwerk, cSection, "Passwort", _passwort)
+        SaveSetting(cAppNameHandwerk, cSection, "Passwort",
+                    System.Convert.ToBase64String(ProtectedData.Protect(Text.Encoding.UTF8.GetBytes(_passwort), Nothing, DataProtectionScope.CurrentUser)))
         SaveSetting(cAppNameHandwerk, cSection, "WindowsStart", If(_winStart, "1", "0"))
         SaveSetting(cAppNameHandwerk, cSection, "Intervall", _intervall.ToString())
         Using run As RegistryKey = Registry.CurrentUser.CreateSubKey(cRunKey)
@@ -37,5 +40,14 @@ Public Module OtherMethods
             End If
         End Using
     End Sub
+
+    ''' <summary>The saved password in plain text; a value saved before it was protected is taken as it is.</summary>
+    Public Function Entschluesselt(gespeichert As String) As String
+        Try
+            Return Text.Encoding.UTF8.GetString(ProtectedData.Unprotect(System.Convert.FromBase64String(gespeichert), Nothing, DataProtectionScope.CurrentUser))
+        Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is CryptographicException
+            Return gespeichert
+        End Try
+    End Function
 
 End Module

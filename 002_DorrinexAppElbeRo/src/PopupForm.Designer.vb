@@ -161,7 +161,7 @@ Partial Class PopupForm
         '
         'PopupForm
         '
-        Me.AcceptButton = Me.CancelFormButton
+        Me.AcceptButton = Me.CloseAppButton
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(332, 244)

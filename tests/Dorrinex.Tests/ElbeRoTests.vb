@@ -49,6 +49,7 @@ Public Class ElbeRoTests
 
     Public Shared Sub GespeicherteAnmeldung()
         Speichere(Parameter("SERVER"), Parameter("DATENBANK"), Parameter("BENUTZER"), Parameter("PASSWORT"))
+        If Parameter("OHNE") <> "" Then Datenbank(Sub(db) db.Element(Parameter("OHNE")).Remove())
         ImTray(Sub(icon)
                    MeldeGespeichert()
                    Bei("DORRINEX-Mobile", Sub(f)
@@ -74,7 +75,13 @@ Public Class ElbeRoTests
                                                    Feld(f, "TextBoxPasswort").Text = "geheim"
                                                    CType(Feld(f, "NumericUpDownIntervall"), NumericUpDown).Value = 25
                                                    CType(Feld(f, "CheckBoxWindowsStart"), CheckBox).Checked = True
-                                                   CType(Feld(f, If(Parameter("KNOPF") = "Speichern", "CloseAppButton", "CancelFormButton")), Button).PerformClick()
+                                                   If Parameter("KNOPF") = "Enter" Then
+                                                       Feld(f, "TextBoxServer").Select()
+                                                       Aktiviere(f)
+                                                       SendKeys.Send("{ENTER}")
+                                                   Else
+                                                       CType(Feld(f, If(Parameter("KNOPF") = "Speichern", "CloseAppButton", "CancelFormButton")), Button).PerformClick()
+                                                   End If
                                                End Sub)
                    TrayKlick(icon, "Einstellungen")
                    MeldeGespeichert()
@@ -128,7 +135,8 @@ Public Class ElbeRoTests
             Dim r = p.Lauf(AddressOf ErsterStart)
             Assert.Contains("FENSTER Anmeldung Dorrinex-Mobile Auftragsüberwachung: Benutzer |  | Passwort |  | Server | (local) | Datenbank | HW", r.Ausgabe)
             Assert.Contains("TRAY Dorrinex-Mobile Auftragsüberwachung sichtbar True", r.Ausgabe)
-            Assert.Contains("GESPEICHERT (local)|HW|ADMIN|geheim|", r.Ausgabe)
+            Assert.Contains("GESPEICHERT (local)|HW|ADMIN|", r.Ausgabe)
+            Assert.DoesNotContain("GESPEICHERT (local)|HW|ADMIN|geheim|", r.Ausgabe)
             Assert.Contains("BERICHTE .\Daten\Berichte DBPFAD .\Daten\Berichte", r.Ausgabe)
             Assert.Contains("RECHTEDATUM False", r.Ausgabe)
             Assert.Contains("FIRMA True IMPORT ''", r.Ausgabe)
@@ -157,15 +165,16 @@ Public Class ElbeRoTests
     End Sub
 
     <Theory>
-    <InlineData("ADMIN", "falsch", "Der Benutzer ADMIN ist nicht bekannt oder das Passwort ist falsch")>
-    <InlineData("MEIER", "meier", "Sie haben nicht das Recht das Programm Handwerk zu starten.")>
-    Public Sub Abweisung_loescht_die_Anmeldung_und_das_Tray_startet_leer(benutzer As String, passwort As String, meldung As String)
+    <InlineData("ADMIN", "falsch", "", "Der Benutzer ADMIN ist nicht bekannt oder das Passwort ist falsch")>
+    <InlineData("MEIER", "meier", "", "Sie haben nicht das Recht das Programm Handwerk zu starten.")>
+    <InlineData("ADMIN", "geheim", "Firmendaten", "Sequence contains no elements")>
+    Public Sub Abweisung_oder_Fehler_beendet_das_Programm(benutzer As String, passwort As String, ohne As String, meldung As String)
         Using p As New Programmordner
-            Dim r = p.Lauf(AddressOf GespeicherteAnmeldung, "TEST_SERVER=(local)", "TEST_DATENBANK=HW", "TEST_BENUTZER=" & benutzer, "TEST_PASSWORT=" & passwort)
+            Dim r = p.Lauf(AddressOf GespeicherteAnmeldung, "TEST_SERVER=(local)", "TEST_DATENBANK=HW", "TEST_BENUTZER=" & benutzer, "TEST_PASSWORT=" & passwort, "TEST_OHNE=" & ohne)
             Assert.Contains(meldung, r.Ausgabe)
-            Assert.Contains("GESPEICHERT ||||", r.Ausgabe)
-            Assert.Contains("POPUP ||||10|False", r.Ausgabe)
-            Assert.Contains("SCHLUSS", r.Ausgabe)
+            Assert.DoesNotContain("TRAY", r.Ausgabe)
+            Assert.False(r.BisZumEnde)
+            If ohne = "" Then Assert.Contains("FENSTER Anmeldung", p.Lauf(AddressOf Abbrechen).Ausgabe)
         End Using
     End Sub
 
@@ -180,13 +189,16 @@ Public Class ElbeRoTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub Einstellungen_speichern_und_der_naechste_Start_liest_sie()
+    <Theory>
+    <InlineData("Speichern")>
+    <InlineData("Enter")>
+    Public Sub Einstellungen_speichern_und_der_naechste_Start_liest_sie(knopf As String)
         Using p As New Programmordner
             p.Lauf(AddressOf ErsterStart)
-            Dim r = p.Lauf(AddressOf Einstellungen, "TEST_KNOPF=Speichern")
+            Dim r = p.Lauf(AddressOf Einstellungen, "TEST_KNOPF=" & knopf)
             Assert.Contains("POPUP (local)|HW|ADMIN|geheim|10|False", r.Ausgabe)
-            Assert.Contains("GESPEICHERT localhost|HW|ADMIN|geheim|1|25", r.Ausgabe)
+            Assert.Matches("GESPEICHERT localhost\|HW\|ADMIN\|[^|\n]+\|1\|25", r.Ausgabe)
+            Assert.DoesNotContain("GESPEICHERT localhost|HW|ADMIN|geheim|", r.Ausgabe)
             Assert.Contains("AUTOSTART """, r.Ausgabe)
             Assert.Contains("EINSTELLUNGEN localhost|25|True", p.Lauf(AddressOf NaechsterStart).Ausgabe)
         End Using
@@ -197,7 +209,7 @@ Public Class ElbeRoTests
         Using p As New Programmordner
             p.Lauf(AddressOf ErsterStart)
             Dim r = p.Lauf(AddressOf Einstellungen, "TEST_KNOPF=Abbrechen")
-            Assert.Contains("GESPEICHERT (local)|HW|ADMIN|geheim|0|10", r.Ausgabe)
+            Assert.Matches("GESPEICHERT \(local\)\|HW\|ADMIN\|[^|\n]+\|0\|10", r.Ausgabe)
             Assert.Contains("AUTOSTART " & vbLf, r.Ausgabe)
             Assert.Contains("EINSTELLUNGEN (local)|10|False", p.Lauf(AddressOf NaechsterStart).Ausgabe)
         End Using
@@ -229,7 +241,7 @@ Public Class ElbeRoTests
     <InlineData(".\Daten\Berichte\REPHW.ADP", "", "", "BERICHTE '.\Daten\Berichte' DBPFAD '.\Daten\Berichte'", "OPTION '.\Daten\Berichte'")>
     <InlineData(".\Daten", "Daten/Berichte", "", "/Daten/Berichte\' DBPFAD '", "/Daten/Berichte\'")>
     <InlineData(".\Daten", "Nur", "", "/Nur\' DBPFAD '", "/Nur\'")>
-    <InlineData(".\Daten", "Daten", "Es existiert kein Berichtsverzeichnis im Verzeichnis: ", "BERICHTE '' DBPFAD '", "OPTION '.\Daten'")>
+    <InlineData(".\Daten", "Daten", "Es existiert kein Berichtsverzeichnis im Verzeichnis: ", "BERICHTE '' DBPFAD ''", "OPTION '.\Daten'")>
     <InlineData(".\Daten", "", "Kein Berichtsverzeichnis eingegeben", "BERICHTE '' DBPFAD ''", "OPTION '.\Daten'")>
     Public Sub Berichtsverzeichnis_gespeichert_gewaehlt_oder_abgelehnt(gespeichert As String, wahl As String, meldung As String, berichte As String,gespeichertNachher As String)
         Using p As New Programmordner
