@@ -347,9 +347,9 @@ Public Class TelteRexMain
     End Sub
 
     Private Sub mnuSetup()
-        ' Any failing call moves on to the next statement, so later checks work with whatever
-        ' state objStartBasisfunktionen has reached.
-        On Error Resume Next
+        ' Any failing call, the admin check included, is reported and ends the command, so
+        ' neither branch runs on an unchecked state.
+        On Error GoTo Fehler
         Dim objStartBasisfunktionen As New StartBasisFunctionen
 
         If IstUserInAdmingruppe(AppObj.User) = True Then
@@ -380,7 +380,10 @@ Public Class TelteRexMain
             FehlerAuswertung(AppObj.User, Nothing,
                              ADErrorType.WarningButOK, "Dieser Programmteil kann nur von einem Benutzer mit Administratorrechten ausgeführt werden.", , False)
         End If
+        Exit Sub
 
+Fehler:
+        FehlerAuswertung(AppObj.User, Err.GetException())
     End Sub
 
     Private Sub BarButtonItemRechProt_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItemRechProt.ItemClick

@@ -159,6 +159,7 @@ Public Class TelteRexTests
     <InlineData("ADMIN", "", "Dieser Programmteil kann nur für einen Netzwerk-Arbeitsplatz gestartet werden.")>
     <InlineData("ADMIN", "SetupPfad=/srv/setup", "Installationsart: NetzwerkInstallation_Server" & vbLf & "SetupAction: True" & vbLf & "SetupPfad: /srv/setup")>
     <InlineData("ADMIN", "Installationsart=1;SetupAction=False", "Installationsart: NetzwerkInstallation_Server" & vbLf & "SetupAction: False" & vbLf & "SetupPfad: " & vbLf)>
+    <InlineData("ADMIN", "Installationsart=x;SetupPfad=/srv/setup", "FENSTER ADHandwerk_TelteRex: Conversion from string ""x"" to type 'Integer' is not valid.")>
     Public Sub Setup_Optionen_nur_fuer_Administratoren_und_Netzwerkserver(benutzer As String, setup As String, erwartet As String)
         Using p As New Programmordner
             Dim r = p.Lauf(AddressOf Menuepunkt, "TEST_PUNKT=BarButtonItemSetupOP", "TEST_SETUP=" & setup,
