@@ -469,12 +469,13 @@ Module AufrufListenAssistent
             FehlerAuswertung(AppObj.User, ex, ADErrorType.fError, "", ADErrButtonStyle.fOK, True, False, "", "", "", "", "", ADAcceptButton.fButton1, ADCancelButton.fButton1, False, 0, "")
             GetTemplateDB = ""
         End Try
-        ' Runs after the lookup even when it failed, writing whatever TemplateDBLocal holds at
-        ' that point. It is skipped with MitFernPlatz.
+        ' Runs after the lookup even when it failed, writing its result, which is empty after a
+        ' failure. It is skipped with MitFernPlatz.
         Try
             If MitFernPlatz = False Then
-                SaveSettingRegistry(cAppNameHandwerk, "STANDARD", DBPfad, TemplateDBLocal, "", False)
+                SaveSettingRegistry(cAppNameHandwerk, "STANDARD", DBPfad, GetTemplateDB, "", False)
             End If
+            MyFolderDialog.Dispose()
             MyFolderDialog = Nothing
         Catch ex As Exception
 

@@ -241,57 +241,57 @@ Partial Public Class Listenassistent
 
             Dim uce As New System.Text.UnicodeEncoding
             ' UnicodeEncoding writes UTF-16. The file at xmlMenuFile is overwritten on each call.
-            Dim tw As New XmlTextWriter(xmlMenuFile, uce)
-            tw.Formatting = Formatting.Indented
-            tw.Indentation = 4
+            Using tw As New XmlTextWriter(xmlMenuFile, uce)
+                tw.Formatting = Formatting.Indented
+                tw.Indentation = 4
 
-            ' Begin document
-            tw.WriteStartDocument()
-            ' write XML
-            ' start with an element
-            tw.WriteStartElement("MenuItems")
-            '' write menu
-            For chk = 0 To rbcMain.Items.Count - 1
-                ' Write a node with attributes
-                tw.WriteStartElement("Item")
-                ' ID must stay the first attribute, because SetzeMenueEintraege uses it to pick
-                ' the item for the attributes that follow.
-                tw.WriteAttributeString("ID", rbcMain.Items(chk).Id.ToString)
-                tw.WriteAttributeString("Name", rbcMain.Items(chk).Name.ToString)
-                tw.WriteAttributeString("Caption", rbcMain.Items(chk).Caption.ToString)
-                tw.WriteAttributeString("Description", rbcMain.Items(chk).Description.ToString)
-                tw.WriteAttributeString("ImageIndex", rbcMain.Items(chk).ImageIndex.ToString)
-                tw.WriteAttributeString("LargeImageIndex", rbcMain.Items(chk).LargeImageIndex.ToString)
-                tw.WriteAttributeString("ItemShortcut", rbcMain.Items(chk).ItemShortcut.ToString)
-                tw.WriteAttributeString("Visible", rbcMain.Items(chk).Visibility.ToString)
+                ' Begin document
+                tw.WriteStartDocument()
+                ' write XML
+                ' start with an element
+                tw.WriteStartElement("MenuItems")
+                '' write menu
+                For chk = 0 To rbcMain.Items.Count - 1
+                    ' Write a node with attributes
+                    tw.WriteStartElement("Item")
+                    ' ID must stay the first attribute, because SetzeMenueEintraege uses it to pick
+                    ' the item for the attributes that follow.
+                    tw.WriteAttributeString("ID", rbcMain.Items(chk).Id.ToString)
+                    tw.WriteAttributeString("Name", rbcMain.Items(chk).Name.ToString)
+                    tw.WriteAttributeString("Caption", rbcMain.Items(chk).Caption.ToString)
+                    tw.WriteAttributeString("Description", rbcMain.Items(chk).Description.ToString)
+                    tw.WriteAttributeString("ImageIndex", rbcMain.Items(chk).ImageIndex.ToString)
+                    tw.WriteAttributeString("LargeImageIndex", rbcMain.Items(chk).LargeImageIndex.ToString)
+                    tw.WriteAttributeString("ItemShortcut", rbcMain.Items(chk).ItemShortcut.ToString)
+                    tw.WriteAttributeString("Visible", rbcMain.Items(chk).Visibility.ToString)
+
+                    tw.WriteEndElement()
+                Next
+
+                ' write toolbar
+                tw.WriteStartElement("Toolbar")
+                ' CStr of the enum writes its numeric value, not its name.
+                tw.WriteAttributeString("Pos", CStr(rbcMain.ToolbarLocation))
+                tw.WriteEndElement()
+
+                ' write ribbon
+                tw.WriteStartElement("Ribbon")
+                tw.WriteAttributeString("Minimized", rbcMain.Minimized.ToString)
 
                 tw.WriteEndElement()
-            Next
 
-            ' write toolbar
-            tw.WriteStartElement("Toolbar")
-            ' CStr of the enum writes its numeric value, not its name.
-            tw.WriteAttributeString("Pos", CStr(rbcMain.ToolbarLocation))
-            tw.WriteEndElement()
+                ' write app
+                tw.WriteStartElement("App")
+                ' This is read back in SetzeMenueEintraege and passed to SetSkinStyle.
+                tw.WriteAttributeString("Skin", defaultLookAndFeel1.LookAndFeel.SkinName)
 
-            ' write ribbon
-            tw.WriteStartElement("Ribbon")
-            tw.WriteAttributeString("Minimized", rbcMain.Minimized.ToString)
+                tw.WriteEndElement()
 
-            tw.WriteEndElement()
+                tw.WriteEndElement()
 
-            ' write app
-            tw.WriteStartElement("App")
-            ' This is read back in SetzeMenueEintraege and passed to SetSkinStyle.
-            tw.WriteAttributeString("Skin", defaultLookAndFeel1.LookAndFeel.SkinName)
-
-            tw.WriteEndElement()
-
-            tw.WriteEndElement()
-
-            ' close writer
-            tw.Close()
-            tw = Nothing
+                ' close writer
+                tw.Close()
+            End Using
         Catch ex As Exception
 
         End Try
@@ -306,7 +306,7 @@ Partial Public Class Listenassistent
 
         ' The reader is created outside the Try. Once reading starts, any failure, whether a
         ' missing file, bad XML or a value CInt or CBool rejects, jumps to the Catch below, which
-        ' only fixes up the skin.
+        ' closes the reader and fixes up the skin.
         Dim objReader As XmlReader = New XmlTextReader(xmlMenuFile)
 
         Try
@@ -417,6 +417,7 @@ Partial Public Class Listenassistent
             End If
 
         Catch
+            objReader.Close()
 
             Try
                 ' tmpSkin holds whatever skin was read before the failure. A partly read or

@@ -457,6 +457,9 @@ Partial Public Class Listenassistent
                         Else
                             x.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentAuswertung?" & ParameterWert & "#AufrufInitFunction", True)
                         End If
+
+                    Case Else
+                        x.Dispose()
                 End Select
 
 

@@ -199,7 +199,7 @@ Partial Public Class Listenassistent
       Call New Dorrinex.Base.HW.Allgemein.AllgemeineFormsHW.AufrufModaleDialoge().ShowBilderZuweisen()
 
     Catch ex As Exception
-
+      Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex)
     End Try
   End Sub
 

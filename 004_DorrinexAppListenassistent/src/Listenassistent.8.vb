@@ -80,9 +80,10 @@ Partial Public Class Listenassistent
     Private Sub misOnlineZugangsdaten_ItemClick(sender As Object, e As ItemClickEventArgs) Handles misOnlineZugangsdaten.ItemClick
         Try
 
-            Dim aMod As New Dorrinex.Base.COM.Allgemein.AllgemeineForms.AufrufModaleDialoge
+            Using aMod As New Dorrinex.Base.COM.Allgemein.AllgemeineForms.AufrufModaleDialoge
 
-            aMod.showOnlineZugangsdaten("")
+                aMod.showOnlineZugangsdaten("")
+            End Using
         Catch ex As Exception
             FehlerAuswertung(AppObj.User, ex)
         End Try
@@ -183,6 +184,7 @@ Partial Public Class Listenassistent
             aMod.ShowRechnungsausgangslisteProtokolle()
 
         Catch ex As Exception
+            FehlerAuswertung(AppObj.User, ex)
         End Try
     End Sub
 
