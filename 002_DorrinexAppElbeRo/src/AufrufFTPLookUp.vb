@@ -195,7 +195,6 @@ Public Module AufrufFTPLookUp
                         Application.DoEvents()
                         Application.EnableVisualStyles()
                         Application.Run(New AppContext())
-                        Exit Sub
                     Else
                         FehlerAuswertung(AppObj.User, Nothing,
                                          ADErrorType.ADerrMsg,
@@ -228,9 +227,6 @@ Public Module AufrufFTPLookUp
             Cursor.Current = Cursors.Default
             End
         End Try
-
-        Application.EnableVisualStyles()
-        Application.Run(New AppContext())
     End Sub
 
     Public Sub UnhandledException(ByVal sender As Object, _

@@ -153,24 +153,14 @@ Public Class ElbeRoTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub Keine_Verbindung_loescht_die_Anmeldung_und_endet()
-        Using p As New Programmordner
-            Dim r = p.Lauf(AddressOf GespeicherteAnmeldung, "TEST_SERVER=(local)", "TEST_DATENBANK=XX", "TEST_BENUTZER=ADMIN", "TEST_PASSWORT=geheim")
-            Assert.Contains("Es konnte keine Verbindung hergestellt werden. Prüfen Sie die Zugangsdaten!", r.Ausgabe)
-            Assert.DoesNotContain("TRAY", r.Ausgabe)
-            Assert.False(r.BisZumEnde)
-            Assert.Contains("FENSTER Anmeldung", p.Lauf(AddressOf Abbrechen).Ausgabe)
-        End Using
-    End Sub
-
     <Theory>
-    <InlineData("ADMIN", "falsch", "", "Der Benutzer ADMIN ist nicht bekannt oder das Passwort ist falsch")>
-    <InlineData("MEIER", "meier", "", "Sie haben nicht das Recht das Programm Handwerk zu starten.")>
-    <InlineData("ADMIN", "geheim", "Firmendaten", "Sequence contains no elements")>
-    Public Sub Abweisung_oder_Fehler_beendet_das_Programm(benutzer As String, passwort As String, ohne As String, meldung As String)
+    <InlineData("XX", "ADMIN", "geheim", "", "Es konnte keine Verbindung hergestellt werden. Prüfen Sie die Zugangsdaten!")>
+    <InlineData("HW", "ADMIN", "falsch", "", "Der Benutzer ADMIN ist nicht bekannt oder das Passwort ist falsch")>
+    <InlineData("HW", "MEIER", "meier", "", "Sie haben nicht das Recht das Programm Handwerk zu starten.")>
+    <InlineData("HW", "ADMIN", "geheim", "Firmendaten", "Sequence contains no elements")>
+    Public Sub Keine_Verbindung_Abweisung_oder_Fehler_beendet_das_Programm(datenbank As String, benutzer As String, passwort As String, ohne As String, meldung As String)
         Using p As New Programmordner
-            Dim r = p.Lauf(AddressOf GespeicherteAnmeldung, "TEST_SERVER=(local)", "TEST_DATENBANK=HW", "TEST_BENUTZER=" & benutzer, "TEST_PASSWORT=" & passwort, "TEST_OHNE=" & ohne)
+            Dim r = p.Lauf(AddressOf GespeicherteAnmeldung, "TEST_SERVER=(local)", "TEST_DATENBANK=" & datenbank, "TEST_BENUTZER=" & benutzer, "TEST_PASSWORT=" & passwort, "TEST_OHNE=" & ohne)
             Assert.Contains(meldung, r.Ausgabe)
             Assert.DoesNotContain("TRAY", r.Ausgabe)
             Assert.False(r.BisZumEnde)
