@@ -212,7 +212,7 @@ Public Class AufrufContainer
         Static HatSubroutine As String = ""
         Dim uobj As Object
         Try
-            uobj = CType(_mainWorkspace.Controls(0), Object)
+            uobj = _mainWorkspace.Controls(0)
             If HatSubroutine = "" Then
 
                 If uobj.GetType.GetMethod("PruefeTagHandler") Is Nothing Then

@@ -194,7 +194,6 @@ Module AufrufListenAssistent
                 Cursor.Current = Cursors.WaitCursor
 
                 Functions.BenutzermanagerObj = AppObjekte.Benutzer
-                Functions.BenutzermanagerObj = AppObjekte.Benutzer
                 AppObjekte.Benutzer.MitWindowsLogin = True
 
                 If Functions.BenutzermanagerObj.PruefeBenutzerUndKennwort(AppObj.User, AppObj.PasswordHW, True) = True Then
@@ -245,8 +244,8 @@ Module AufrufListenAssistent
                         ' errors are caught inside LadeSpellerDictionary because an exception left
                         ' unhandled on a worker thread ends the process; the UnhandledException
                         ' handler only reports it.
-                        Dim watch As New System.Threading.Thread(AddressOf LadeSpellerDictionary)
-                        watch.Start()
+                        Dim SpellerThread As New System.Threading.Thread(AddressOf LadeSpellerDictionary)
+                        SpellerThread.Start()
 
 
                         'Die ProgramOptionen nachlesen
@@ -255,7 +254,7 @@ Module AufrufListenAssistent
                             ' Exceptions from CheckOptions are ignored so that options trouble
                             ' does not stop start-up.
                             Try
-                                Dim a As Integer = Dlg.CheckOptions()
+                                Dlg.CheckOptions()
                             Catch Ex As Exception
 
                             Finally
@@ -284,14 +283,6 @@ Module AufrufListenAssistent
 
                         End If
 
-
-                        Cursor.Current = Cursors.WaitCursor
-
-                        Cursor.Current = Cursors.WaitCursor
-
-                        Cursor.Current = Cursors.WaitCursor
-
-                        Cursor.Current = Cursors.WaitCursor
 
                         Cursor.Current = Cursors.WaitCursor
 

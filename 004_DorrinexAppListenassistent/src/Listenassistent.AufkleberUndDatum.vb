@@ -8,7 +8,7 @@ Partial Public Class Listenassistent
 
     Private Sub BarButtonItemAlleAufkleber_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemAlleAufkleber.ItemClick
         Try
-            StarteNavAssemblie(CInt("0"), _
+            StarteNavAssemblie(0, _
                                "ListenAssistentAuswertung", "ListenAssistentAuswertung", _
                                True, String.Empty, False, _
                                True, _
@@ -27,7 +27,7 @@ Partial Public Class Listenassistent
         ' message.
         If ThePrintmanager.PruefeLizenz Then
             Try
-                StarteNavAssemblie(CInt("0"), _
+                StarteNavAssemblie(0, _
                                    "ListenAssistentAufkleberStamm", "ListenAssistentAufkleberStamm", _
                                    True, String.Empty, False, _
                                    True, _
@@ -72,7 +72,7 @@ Partial Public Class Listenassistent
 
     Private Sub BarButtonItemDruckerzuordnungen_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemDruckerzuordnungen.ItemClick
         Try
-            StarteNavAssemblie(CInt("0"), _
+            StarteNavAssemblie(0, _
                                    "Druckerzuordnung", "Druckerzuordnung", _
                                    True, String.Empty, False, _
                                    True, _

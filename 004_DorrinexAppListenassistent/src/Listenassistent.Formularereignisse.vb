@@ -5,7 +5,7 @@ Imports Dorrinex.Skins
 Partial Public Class Listenassistent
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Sub Handwerkmain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Listenassistent_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Saving runs in this order, so if the toolbar save throws, the manager and menu layouts
         ' are not saved either.
         Try
@@ -27,7 +27,7 @@ Partial Public Class Listenassistent
 
     End Sub
 
-    Private Sub Handwerkmain_HelpButtonClicked(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
+    Private Sub Listenassistent_HelpButtonClicked(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
 
     End Sub
 
@@ -35,14 +35,14 @@ Partial Public Class Listenassistent
     ''' KeyDown also fires for Caps Lock itself, which raises no KeyPress, so the state is checked
     ''' as soon as the key is toggled.
     ''' </summary>
-    Private Sub Handwerkmain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Listenassistent_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         CheckCapsLock()
     End Sub
 
     ''' <summary>
     ''' A key that produces a character raises both events, so the check runs twice for it.
     ''' </summary>
-    Private Sub Handwerkmain_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub Listenassistent_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         CheckCapsLock()
     End Sub
 End Class

@@ -571,9 +571,9 @@ Partial Class Listenassistent
 
                 ' A fresh PLZManager is created for each import; Init must run before
                 ' PlzImportieren on that instance.
-                Dim plzManger As New Base.COM.Allgemein.DorrinexPLZ.PLZManager
-                plzManger.Init(False)
-                plzManger.PlzImportieren()
+                Dim plzManager As New Base.COM.Allgemein.DorrinexPLZ.PLZManager
+                plzManager.Init(False)
+                plzManager.PlzImportieren()
             Else
                 ' No exception object is passed here, only the message text, so the refusal is
                 ' reported through the same error handling as real failures.

@@ -25,9 +25,7 @@ Partial Public Class Listenassistent
     Try
 
 
-      ' CInt("0") converts the string at run time and always yields 0. Every handler passes this
-      ' same 0 as the first argument.
-      StarteNavAssemblie(CInt("0"), "SchnittstellenImport", "SchnittstellenImportDatanorm", True, String.Empty, False, True, Nothing, "Datanorm", "Datanorm", False)
+      StarteNavAssemblie(0, "SchnittstellenImport", "SchnittstellenImportDatanorm", True, String.Empty, False, True, Nothing, "Datanorm", "Datanorm", False)
     Catch ex As Exception
       ' This catch keeps an exception from the start call from leaving the click handler. It is
       ' reported through FehlerAuswertung with the current user, error type adError and an OK-only
@@ -40,7 +38,7 @@ Partial Public Class Listenassistent
     Try
 
 
-      StarteNavAssemblie(CInt("0"), "SchnittstellenImport", "SchnittstellenImportEldanorm", True, String.Empty, False, True, Nothing, "Eldanorm", "Eldanorm", False)
+      StarteNavAssemblie(0, "SchnittstellenImport", "SchnittstellenImportEldanorm", True, String.Empty, False, True, Nothing, "Eldanorm", "Eldanorm", False)
     Catch ex As Exception
       Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrorType.adError, "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrButtonStyle.adOKOnly, True, False, "", "", "", "", "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADAcceptButton.adAcceptDefault, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADCancelButton.adCancelDefault, False, 0, "")
     End Try
@@ -52,7 +50,7 @@ Partial Public Class Listenassistent
 
       ' In this entry the ninth argument "Elektro" differs from the tenth "Elektrokatalog".
       ' Datanorm, Eldanorm, Elmer and Lowey pass the same word twice.
-      StarteNavAssemblie(CInt("0"), "SchnittstellenImport", "SchnittstellenImportElektro", True, String.Empty, False, True, Nothing, "Elektro", "Elektrokatalog", False)
+      StarteNavAssemblie(0, "SchnittstellenImport", "SchnittstellenImportElektro", True, String.Empty, False, True, Nothing, "Elektro", "Elektrokatalog", False)
     Catch ex As Exception
       Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrorType.adError, "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrButtonStyle.adOKOnly, True, False, "", "", "", "", "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADAcceptButton.adAcceptDefault, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADCancelButton.adCancelDefault, False, 0, "")
     End Try
@@ -62,7 +60,7 @@ Partial Public Class Listenassistent
     Try
 
 
-      StarteNavAssemblie(CInt("0"), "SchnittstellenImport", "SchnittstellenImportElmer", True, String.Empty, False, True, Nothing, "Elmer", "Elmer", False)
+      StarteNavAssemblie(0, "SchnittstellenImport", "SchnittstellenImportElmer", True, String.Empty, False, True, Nothing, "Elmer", "Elmer", False)
     Catch ex As Exception
       Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrorType.adError, "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrButtonStyle.adOKOnly, True, False, "", "", "", "", "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADAcceptButton.adAcceptDefault, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADCancelButton.adCancelDefault, False, 0, "")
     End Try
@@ -72,7 +70,7 @@ Partial Public Class Listenassistent
     Try
 
 
-      StarteNavAssemblie(CInt("0"), "SchnittstellenImport", "SchnittstellenImportLowey", True, String.Empty, False, True, Nothing, "Lowey", "Lowey", False)
+      StarteNavAssemblie(0, "SchnittstellenImport", "SchnittstellenImportLowey", True, String.Empty, False, True, Nothing, "Lowey", "Lowey", False)
     Catch ex As Exception
       Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrorType.adError, "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrButtonStyle.adOKOnly, True, False, "", "", "", "", "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADAcceptButton.adAcceptDefault, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADCancelButton.adCancelDefault, False, 0, "")
     End Try
@@ -82,7 +80,7 @@ Partial Public Class Listenassistent
     Try
       ' Here the second and third arguments are the same name, VorgabezeitenExport. The imports
       ' instead share the group "SchnittstellenImport" and differ only in the third argument.
-      StarteNavAssemblie(CInt("0"), "VorgabezeitenExport", "VorgabezeitenExport", True, String.Empty, False, True, Nothing, "VorgabeZeiten", "Vorgabezeiten ausgeben", False)
+      StarteNavAssemblie(0, "VorgabezeitenExport", "VorgabezeitenExport", True, String.Empty, False, True, Nothing, "VorgabeZeiten", "Vorgabezeiten ausgeben", False)
     Catch ex As Exception
       Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrorType.adError, "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrButtonStyle.adOKOnly, True, False, "", "", "", "", "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADAcceptButton.adAcceptDefault, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADCancelButton.adCancelDefault, False, 0, "")
     End Try
@@ -93,7 +91,7 @@ Partial Public Class Listenassistent
     Try
       ' The third argument spells the name as "Onorm" without the umlaut. Only the last two
       ' captions carry "Ö", and the tenth adds "(B2062)".
-      StarteNavAssemblie(CInt("0"), "SchnittstellenImport", "SchnittstellenImportOnorm", True, String.Empty, False, True, Nothing, "ÖNorm", "ÖNorm (B2062)", False)
+      StarteNavAssemblie(0, "SchnittstellenImport", "SchnittstellenImportOnorm", True, String.Empty, False, True, Nothing, "ÖNorm", "ÖNorm (B2062)", False)
     Catch ex As Exception
       Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrorType.adError, "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrButtonStyle.adOKOnly, True, False, "", "", "", "", "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADAcceptButton.adAcceptDefault, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADCancelButton.adCancelDefault, False, 0, "")
     End Try
@@ -103,7 +101,7 @@ Partial Public Class Listenassistent
     Try
       ' The overview handlers share the group "Uebersicht" and repeat the third argument as the
       ' ninth. The tenth is the caption, the only place with umlauts.
-      StarteNavAssemblie(CInt("0"), "Uebersicht", "Beleguebersicht", True, String.Empty, False, True, Nothing, "Beleguebersicht", "Belegübersicht", False)
+      StarteNavAssemblie(0, "Uebersicht", "Beleguebersicht", True, String.Empty, False, True, Nothing, "Beleguebersicht", "Belegübersicht", False)
     Catch ex As Exception
       Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrorType.adError, "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrButtonStyle.adOKOnly, True, False, "", "", "", "", "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADAcceptButton.adAcceptDefault, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADCancelButton.adCancelDefault, False, 0, "")
     End Try
@@ -113,7 +111,7 @@ Partial Public Class Listenassistent
     Try
       ' The third argument is "Auftraguebersicht", without the "s" that appears in the ribbon item
       ' name imAuftragsuebersicht.
-      StarteNavAssemblie(CInt("0"), "Uebersicht", "Auftraguebersicht", True, String.Empty, False, True, Nothing, "Auftraguebersicht", "Auftragübersicht", False)
+      StarteNavAssemblie(0, "Uebersicht", "Auftraguebersicht", True, String.Empty, False, True, Nothing, "Auftraguebersicht", "Auftragübersicht", False)
     Catch ex As Exception
       Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrorType.adError, "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrButtonStyle.adOKOnly, True, False, "", "", "", "", "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADAcceptButton.adAcceptDefault, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADCancelButton.adCancelDefault, False, 0, "")
     End Try
@@ -123,7 +121,7 @@ Partial Public Class Listenassistent
     Try
       ' This item, miMontageauftragsuebersicht, starts "Montageuebersicht", so the started name is
       ' shorter than the item name.
-      StarteNavAssemblie(CInt("0"), "Uebersicht", "Montageuebersicht", True, String.Empty, False, True, Nothing, "Montageuebersicht", "Montageübersicht", False)
+      StarteNavAssemblie(0, "Uebersicht", "Montageuebersicht", True, String.Empty, False, True, Nothing, "Montageuebersicht", "Montageübersicht", False)
     Catch ex As Exception
       Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrorType.adError, "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrButtonStyle.adOKOnly, True, False, "", "", "", "", "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADAcceptButton.adAcceptDefault, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADCancelButton.adCancelDefault, False, 0, "")
     End Try
@@ -133,7 +131,7 @@ Partial Public Class Listenassistent
     Try
       ' The item miUeberweisungstraeger starts "Ueberweisungen", and its caption is
       ' "Überweisungen".
-      StarteNavAssemblie(CInt("0"), "Uebersicht", "Ueberweisungen", True, String.Empty, False, True, Nothing, "Ueberweisungen", "Überweisungen", False)
+      StarteNavAssemblie(0, "Uebersicht", "Ueberweisungen", True, String.Empty, False, True, Nothing, "Ueberweisungen", "Überweisungen", False)
     Catch ex As Exception
       Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrorType.adError, "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrButtonStyle.adOKOnly, True, False, "", "", "", "", "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADAcceptButton.adAcceptDefault, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADCancelButton.adCancelDefault, False, 0, "")
     End Try
@@ -141,7 +139,7 @@ Partial Public Class Listenassistent
 
   Private Sub miBestelluebersicht_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles miBestelluebersicht.ItemClick
     Try
-      StarteNavAssemblie(CInt("0"), "Uebersicht", "Bestelluebersicht", True, String.Empty, False, True, Nothing, "Bestelluebersicht", "Bestellübersicht", False)
+      StarteNavAssemblie(0, "Uebersicht", "Bestelluebersicht", True, String.Empty, False, True, Nothing, "Bestelluebersicht", "Bestellübersicht", False)
     Catch ex As Exception
       Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrorType.adError, "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrButtonStyle.adOKOnly, True, False, "", "", "", "", "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADAcceptButton.adAcceptDefault, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADCancelButton.adCancelDefault, False, 0, "")
     End Try
@@ -151,7 +149,7 @@ Partial Public Class Listenassistent
     Try
       ' The ninth argument is written without a space, while the caption "Offene Bestellungen" has
       ' one.
-      StarteNavAssemblie(CInt("0"), "Uebersicht", "OffeneBestellungen", True, String.Empty, False, True, Nothing, "OffeneBestellungen", "Offene Bestellungen", False)
+      StarteNavAssemblie(0, "Uebersicht", "OffeneBestellungen", True, String.Empty, False, True, Nothing, "OffeneBestellungen", "Offene Bestellungen", False)
     Catch ex As Exception
       Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrorType.adError, "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrButtonStyle.adOKOnly, True, False, "", "", "", "", "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADAcceptButton.adAcceptDefault, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADCancelButton.adCancelDefault, False, 0, "")
     End Try
@@ -161,7 +159,7 @@ Partial Public Class Listenassistent
     Try
       ' The delivery-note overview is started under the prefixed name "WELieferscheine", and its
       ' caption spells out "Wareneingang Lieferscheine".
-      StarteNavAssemblie(CInt("0"), "Uebersicht", "WELieferscheine", True, String.Empty, False, True, Nothing, "WELieferscheine", "Wareneingang Lieferscheine", False)
+      StarteNavAssemblie(0, "Uebersicht", "WELieferscheine", True, String.Empty, False, True, Nothing, "WELieferscheine", "Wareneingang Lieferscheine", False)
     Catch ex As Exception
       Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrorType.adError, "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrButtonStyle.adOKOnly, True, False, "", "", "", "", "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADAcceptButton.adAcceptDefault, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADCancelButton.adCancelDefault, False, 0, "")
     End Try
@@ -171,7 +169,7 @@ Partial Public Class Listenassistent
     Try
       ' Like the delivery notes, the invoice overview uses the "WE" prefix in the third and ninth
       ' arguments and the full "Wareneingang" in the caption.
-      StarteNavAssemblie(CInt("0"), "Uebersicht", "WERechnungen", True, String.Empty, False, True, Nothing, "WERechnungen", "Wareneingang Rechnungen", False)
+      StarteNavAssemblie(0, "Uebersicht", "WERechnungen", True, String.Empty, False, True, Nothing, "WERechnungen", "Wareneingang Rechnungen", False)
     Catch ex As Exception
       Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrorType.adError, "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrButtonStyle.adOKOnly, True, False, "", "", "", "", "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADAcceptButton.adAcceptDefault, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADCancelButton.adCancelDefault, False, 0, "")
     End Try
@@ -181,7 +179,7 @@ Partial Public Class Listenassistent
     Try
       ' Here all three name arguments are the same word, "Preisspiegel", because the caption has
       ' no umlaut to differ by.
-      StarteNavAssemblie(CInt("0"), "Uebersicht", "Preisspiegel", True, String.Empty, False, True, Nothing, "Preisspiegel", "Preisspiegel", False)
+      StarteNavAssemblie(0, "Uebersicht", "Preisspiegel", True, String.Empty, False, True, Nothing, "Preisspiegel", "Preisspiegel", False)
     Catch ex As Exception
       Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.FehlerAuswertung(AufrufListenAssistent.AppObj.User, ex, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrorType.adError, "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADErrButtonStyle.adOKOnly, True, False, "", "", "", "", "", Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADAcceptButton.adAcceptDefault, Dorrinex.Base.HW.Allgemein.Fehlerverwaltung.FehlerFunktionen.ADCancelButton.adCancelDefault, False, 0, "")
     End Try

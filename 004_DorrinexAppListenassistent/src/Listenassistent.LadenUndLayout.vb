@@ -13,7 +13,7 @@ Partial Public Class Listenassistent
 
 #Region "Load Form"
 
-    Private Sub Handwerkmain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Listenassistent_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             System.Windows.Forms.Application.DoEvents()
 
@@ -148,7 +148,7 @@ Partial Public Class Listenassistent
 
     End Sub
 
-    Private Sub Handwerkmain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub Listenassistent_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
 
@@ -449,9 +449,9 @@ Partial Public Class Listenassistent
         ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) _
         Handles miDruckerEinstellung.ItemClick
         Try
-            ' Printer assignment is opened by name through StarteNavAssemblie. CInt("0") passes 0.
+            ' Printer assignment is opened by name through StarteNavAssemblie.
             Call StarteNavAssemblie( _
-                       CInt("0"), _
+                       0, _
                        "Druckerzuordnung", _
                       "Druckerzuordnung", True, _
                        String.Empty, False, True, Nothing, "", "Druckerzuordnung", False)
@@ -471,10 +471,7 @@ Partial Public Class Listenassistent
     ''' </summary>
     Private ReadOnly Property GetActiveMdiChild() As AufrufContainer
         Get
-            Dim AfCon As AufrufContainer
-
-            AfCon = CType(ActiveMdiChild, AufrufContainer)
-            Return AfCon
+            Return CType(ActiveMdiChild, AufrufContainer)
         End Get
     End Property
 

@@ -24,7 +24,7 @@ Partial Public Class Listenassistent
         ' Start time for the load figure in the status bar. It is taken before the count check, so
         ' the figure covers the whole call.
         Dim Anfang As DateTime = Date.Now
-        Dim x As AufrufContainer
+        Dim Fenster As AufrufContainer
         Dim CopyContOK As Integer = 0
 
         ' The count check gets a 0/1 flag rather than the object itself: 1 only when a navigation
@@ -42,109 +42,109 @@ Partial Public Class Listenassistent
 
                 ' The container is created before the rights check in the cases that have one, so
                 ' a denied module still builds and then disposes it.
-                x = New AufrufContainer(FormName, FormNameFenster, AnzahlFensterInstanz, FormNameCaption)
+                Fenster = New AufrufContainer(FormName, FormNameFenster, AnzahlFensterInstanz, FormNameCaption)
                 ' The handler is attached before MdiParent and Show, so it also sees resizes made
                 ' while the child is first laid out.
-                AddHandler x.Resize, AddressOf NavAssembley_Resize
+                AddHandler Fenster.Resize, AddressOf NavAssembley_Resize
 
                 ' MdiParent must be set before Show, so the container opens inside this window and
                 ' not as a separate top-level form.
-                x.MdiParent = Me
+                Fenster.MdiParent = Me
 
                 Select Case FormName
 
                     Case "Adressenstamm"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Adressenstamm?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Adressenstamm?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Adressenstamm?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Adressenstamm?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "Kundenstamm"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Kundenstamm?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Kundenstamm?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Kundenstamm?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Kundenstamm?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "Lieferantenstamm"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Lieferantenstamm?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Lieferantenstamm?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Lieferantenstamm?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Lieferantenstamm?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     ' This case loads the GaebSchnittstelle address, not a module named after the
                     ' case, and never passes ParameterWert.
                     Case "ArtikelstammVerwaltung"
-                        x.Show()
+                        Fenster.Show()
 
-                        x.Init("dorrinex-net://App/Dorrinex/Handwerk/GaebSchnittstelle?EParWert#AufrufInitFunction")
+                        Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/GaebSchnittstelle?EParWert#AufrufInitFunction")
 
                     ' Druckerzuordnung, UmsatzMaterial and Textstamm always send EParWert and
                     ' ignore ParameterWert.
                     Case "Druckerzuordnung"
 
-                        x.Show()
+                        Fenster.Show()
 
-                        x.Init("dorrinex-net://App/Dorrinex/Handwerk/Druckerzuordnung?EParWert#AufrufInitFunction")
+                        Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Druckerzuordnung?EParWert#AufrufInitFunction")
 
                     Case "UmsatzMaterial"
-                        x.Show()
+                        Fenster.Show()
 
-                        x.Init("dorrinex-net://App/Dorrinex/Handwerk/UmsatzMaterial?EParWert#AufrufInitFunction")
+                        Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/UmsatzMaterial?EParWert#AufrufInitFunction")
 
 
                     Case "Textstamm"
-                        x.Show()
+                        Fenster.Show()
 
-                        x.Init("dorrinex-net://App/Dorrinex/Handwerk/Textstamm?EParWert#AufrufInitFunction")
+                        Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Textstamm?EParWert#AufrufInitFunction")
 
                     Case "Uebersicht"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Uebersicht?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Uebersicht?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Uebersicht?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Uebersicht?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "SchnittstellenImport"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/SchnittstellenImport?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/SchnittstellenImport?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/SchnittstellenImport?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/SchnittstellenImport?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "GaebSchnittstelle"
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/GaebSchnittstelle?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/GaebSchnittstelle?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/GaebSchnittstelle?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/GaebSchnittstelle?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "FibuDatenUebergabe"
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/FibuDatenUebergabe?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/FibuDatenUebergabe?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/FibuDatenUebergabe?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/FibuDatenUebergabe?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
 
@@ -154,16 +154,16 @@ Partial Public Class Listenassistent
                     Case "Artikelstamm"
 
                         If RightView(RightNames.Artikelstamm) = True Then
-                            x.Show()
+                            Fenster.Show()
 
                             If Trim(ParameterWert) = String.Empty Then
-                                x.Init("dorrinex-net://App/Dorrinex/Handwerk/Artikelstamm?EParWert#AufrufInitFunction")
+                                Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Artikelstamm?EParWert#AufrufInitFunction")
                             Else
-                                x.Init("dorrinex-net://App/Dorrinex/Handwerk/Artikelstamm?" & ParameterWert & "#AufrufInitFunction")
+                                Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Artikelstamm?" & ParameterWert & "#AufrufInitFunction")
                             End If
                         Else
-                            x.Close()
-                            x.Dispose()
+                            Fenster.Close()
+                            Fenster.Dispose()
                             Return False
 
                         End If
@@ -172,17 +172,17 @@ Partial Public Class Listenassistent
                     Case "Personalstamm"
 
                         If RightView(RightNames.Personalstamm) = True Then
-                            x.Show()
+                            Fenster.Show()
 
                             If Trim(ParameterWert) = String.Empty Then
-                                x.Init("dorrinex-net://App/Dorrinex/Handwerk/PersonalstammBew?EParWert#AufrufInitFunction")
+                                Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/PersonalstammBew?EParWert#AufrufInitFunction")
                             Else
-                                x.Init("dorrinex-net://App/Dorrinex/Handwerk/PersonalstammBew?" & ParameterWert & "#AufrufInitFunction")
+                                Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/PersonalstammBew?" & ParameterWert & "#AufrufInitFunction")
                             End If
 
                         Else
-                            x.Close()
-                            x.Dispose()
+                            Fenster.Close()
+                            Fenster.Dispose()
 
                             Return False
                         End If
@@ -191,17 +191,17 @@ Partial Public Class Listenassistent
 
                         If RightView(RightNames.Belegverwaltung) = True Then
 
-                            x.Show()
+                            Fenster.Show()
 
                             If Trim(ParameterWert) = String.Empty Then
-                                x.Init("dorrinex-net://App/Dorrinex/Handwerk/Belegverwaltung?EParWert#AufrufInitFunction")
+                                Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Belegverwaltung?EParWert#AufrufInitFunction")
                             Else
-                                x.Init("dorrinex-net://App/Dorrinex/Handwerk/Belegverwaltung?" & ParameterWert & "#AufrufInitFunction")
+                                Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Belegverwaltung?" & ParameterWert & "#AufrufInitFunction")
                             End If
 
                         Else
-                            x.Close()
-                            x.Dispose()
+                            Fenster.Close()
+                            Fenster.Dispose()
 
                             Return False
                         End If
@@ -211,188 +211,188 @@ Partial Public Class Listenassistent
                     Case "Belegbearbeitung"
 
                         If RightView(RightNames.Belegverwaltung) = True Then
-                            x.Show()
+                            Fenster.Show()
 
                             If Trim(ParameterWert) = String.Empty Then
-                                x.Init("dorrinex-net://App/Dorrinex/Handwerk/BelegBearbeitung?EParWert#AufrufInitFunction")
+                                Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/BelegBearbeitung?EParWert#AufrufInitFunction")
                             Else
-                                x.Init("dorrinex-net://App/Dorrinex/Handwerk/BelegBearbeitung?" & ParameterWert & "#AufrufInitFunction")
+                                Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/BelegBearbeitung?" & ParameterWert & "#AufrufInitFunction")
                             End If
 
                         Else
-                            x.Close()
-                            x.Dispose()
+                            Fenster.Close()
+                            Fenster.Dispose()
 
                             Return False
                         End If
                     Case "Mareonverwaltung"
 
                         If RightView(RightNames.Mareonverwaltung) = True Then
-                            x.Show()
+                            Fenster.Show()
 
                             If Trim(ParameterWert) = String.Empty Then
-                                x.Init("dorrinex-net://App/Dorrinex/Handwerk/Mareonverwaltung?EParWert#AufrufInitFunction")
+                                Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Mareonverwaltung?EParWert#AufrufInitFunction")
                             Else
-                                x.Init("dorrinex-net://App/Dorrinex/Handwerk/Mareonverwaltung?" & ParameterWert & "#AufrufInitFunction")
+                                Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Mareonverwaltung?" & ParameterWert & "#AufrufInitFunction")
                             End If
 
                         Else
-                            x.Close()
-                            x.Dispose()
+                            Fenster.Close()
+                            Fenster.Dispose()
 
                             Return False
                         End If
 
                     Case "VorgabezeitenExport"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/VorgabeZeitenExport?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/VorgabeZeitenExport?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/VorgabeZeitenExport?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/VorgabeZeitenExport?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "Lohnarten"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Lohnarten?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Lohnarten?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Lohnarten?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Lohnarten?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "Formelverwaltung"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Formelverwaltung?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Formelverwaltung?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Formelverwaltung?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Formelverwaltung?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "Konten"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Konten?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Konten?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Konten?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Konten?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "Dokumente"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Dokumente?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Dokumente?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Dokumente?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Dokumente?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "Kalkulationswerte"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Kalkulationswerte?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Kalkulationswerte?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Kalkulationswerte?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Kalkulationswerte?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "Protokolle"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Protokolle?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Protokolle?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Protokolle?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Protokolle?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "Gespraechsnotizen"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Gespraechsnotizen?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Gespraechsnotizen?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Gespraechsnotizen?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Gespraechsnotizen?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "DatanormOnline"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/DatanormOnline?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/DatanormOnline?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/DatanormOnline?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/DatanormOnline?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "OPVerwaltung"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/OPVerwaltung?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/OPVerwaltung?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/OPVerwaltung?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/OPVerwaltung?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "FirmenStammHW"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/FirmenStammHW?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/FirmenStammHW?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/FirmenStammHW?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/FirmenStammHW?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "Lohnschnellerfassung"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/LohnschnellErfassung?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/LohnschnellErfassung?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/LohnschnellErfassung?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/LohnschnellErfassung?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "StandardBelegGridTest"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/StandardBelegGridTest?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/StandardBelegGridTest?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/StandardBelegGridTest?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/StandardBelegGridTest?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     ' KundenstammAlt opens the Kundenstammverwaltung path. The Kundenstamm case
                     ' uses a different module.
                     Case "KundenstammAlt"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Kundenstammverwaltung?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Kundenstammverwaltung?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/Kundenstammverwaltung?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/Kundenstammverwaltung?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "Mobilcenter"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/MobilCenter?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/MobilCenter?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/MobilCenter?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/MobilCenter?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     ' ListenAssistentSichten, FeldAttribute, AufkleberStamm, Grafiken and
@@ -400,66 +400,66 @@ Partial Public Class Listenassistent
                     ' all other modules use the one-argument form. Keep this split when adding
                     ' cases.
                     Case "ListenAssistentSichten"
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentSichten?EParWert#AufrufInitFunction", True)
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentSichten?EParWert#AufrufInitFunction", True)
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentSichten?" & ParameterWert & "#AufrufInitFunction", True)
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentSichten?" & ParameterWert & "#AufrufInitFunction", True)
                         End If
 
                     Case "ListenAssistentFeldAttribute"
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentFeldAttribute?EParWert#AufrufInitFunction", True)
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentFeldAttribute?EParWert#AufrufInitFunction", True)
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentFeldAttribute?" & ParameterWert & "#AufrufInitFunction", True)
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentFeldAttribute?" & ParameterWert & "#AufrufInitFunction", True)
                         End If
 
                     Case "ListenAssistentStamm"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentStamm?EParWert#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentStamm?EParWert#AufrufInitFunction")
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentStamm?" & ParameterWert & "#AufrufInitFunction")
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentStamm?" & ParameterWert & "#AufrufInitFunction")
                         End If
 
                     Case "ListenAssistentAufkleberStamm"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentAufkleberStamm?EParWert#AufrufInitFunction", True)
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentAufkleberStamm?EParWert#AufrufInitFunction", True)
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentAufkleberStamm?" & ParameterWert & "#AufrufInitFunction", True)
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentAufkleberStamm?" & ParameterWert & "#AufrufInitFunction", True)
                         End If
 
                     ' ListenAssistentGrafiken loads the ListenAssistentSichtGrafik path.
                     Case "ListenAssistentGrafiken"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentSichtGrafik?EParWert#AufrufInitFunction", True)
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentSichtGrafik?EParWert#AufrufInitFunction", True)
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentSichtGrafik?" & ParameterWert & "#AufrufInitFunction", True)
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentSichtGrafik?" & ParameterWert & "#AufrufInitFunction", True)
                         End If
 
                     Case "ListenAssistentAuswertung"
 
-                        x.Show()
+                        Fenster.Show()
 
                         If Trim(ParameterWert) = String.Empty Then
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentAuswertung?EParWert#AufrufInitFunction", True)
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentAuswertung?EParWert#AufrufInitFunction", True)
                         Else
-                            x.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentAuswertung?" & ParameterWert & "#AufrufInitFunction", True)
+                            Fenster.Init("dorrinex-net://App/Dorrinex/Handwerk/ListenAssistentAuswertung?" & ParameterWert & "#AufrufInitFunction", True)
                         End If
 
                     Case Else
-                        x.Dispose()
+                        Fenster.Dispose()
                 End Select
 
 
