@@ -257,9 +257,8 @@ Public Class TelteRexMain
         strMessage =
           "Die Funktion zum Einspielen von Init-Werten wurde in den ""DORRINEX SQL Server Explorer"" integriert." & vbCrLf & _
           " Soll nun der DORRINEX SQL Server Explorer gestartet werden?"
-        ' A return value of 6 is the Yes answer of a Yes/No question.
         If FehlerAuswertung(AppObj.User, Nothing,
-                         ADErrorType.QuestionYesNO, strMessage, ADErrButtonStyle.YesNo, False) = 6 Then
+                         ADErrorType.QuestionYesNO, strMessage, ADErrButtonStyle.YesNo, False) = MsgBoxResult.Yes Then
             Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
             Process.Start(IO.Path.Combine(AppObj.EXEDIR, "Dorrinex.App.DorrinexSQLServerExplorer.exe"))
         End If
@@ -273,7 +272,6 @@ Public Class TelteRexMain
                 Exit Sub
             End If
         Next
-        Dim frm1 As New XtraFormDBServices
         frm = New XtraFormDBServices With {.Name = "DBServicex", .MdiParent = Me}
         frm.Show()
     End Sub
