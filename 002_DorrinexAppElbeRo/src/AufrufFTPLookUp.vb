@@ -71,7 +71,7 @@ Public Module AufrufFTPLookUp
 
             ' Builds a day.month.year string with two, two and four digits, so day 5 of month
             ' 3 gives "05.03." followed by the four-digit year.
-            AppObj.SetzeVerarbeitungsdatum(Format(CLng(Today.Day), "00") + "." + Format(CLng(Today.Month), "00") + "." + Format(CLng(Today.Year), "0000"))
+            AppObj.SetzeVerarbeitungsdatum(Format(Today.Day, "00") + "." + Format(Today.Month, "00") + "." + Format(Today.Year, "0000"))
 
             Application.SetCompatibleTextRenderingDefault(False)
             Application.EnableVisualStyles()
@@ -316,12 +316,12 @@ Public Module AufrufFTPLookUp
                 If firstDir.Length = 0 Then
                     ' Err.Raise lands in the Catch below, so a cancelled or empty choice ends
                     ' with an error message and an empty result.
-                    Err.Raise(-2147220504, AppObj.Name, "Kein Berichtsverzeichnis eingegeben")
+                    Err.Raise(vbObjectError + 1000, AppObj.Name, "Kein Berichtsverzeichnis eingegeben")
                 End If
 
                 TemplateDir = MakePath(firstDir)
                 If (File.Exists(MakePath(firstDir, "\Berichtell\Standard.Bel")) = False) And (File.Exists(MakePath(firstDir, "\BerichtellOrg\Standard.Bel")) = False) Then
-                    Err.Raise(-2147220504, AppObj.Name, "Es existiert kein Berichtsverzeichnis im Verzeichnis: " & firstDir)
+                    Err.Raise(vbObjectError + 1000, AppObj.Name, "Es existiert kein Berichtsverzeichnis im Verzeichnis: " & firstDir)
                 Else
                     If MitFernPlatz = False Then
                         AppObj.HW.BenutzeroptionenHW.SaveSetting(cAppNameHandwerk, cTemplateBew, TemplateDir, "STANDARD", "Pfad fÜr MasterReportDB", True)

@@ -23,7 +23,7 @@ Partial Class PopupForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.CancelFormButton = New System.Windows.Forms.Button()
-        Me.CloseAppButton = New System.Windows.Forms.Button()
+        Me.SaveButton = New System.Windows.Forms.Button()
         Me.CheckBoxWindowsStart = New System.Windows.Forms.CheckBox()
         Me.NumericUpDownIntervall = New System.Windows.Forms.NumericUpDown()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -48,14 +48,14 @@ Partial Class PopupForm
         Me.CancelFormButton.Text = "Abbrechen"
         Me.CancelFormButton.UseVisualStyleBackColor = True
         '
-        'CloseAppButton
+        'SaveButton
         '
-        Me.CloseAppButton.Location = New System.Drawing.Point(245, 209)
-        Me.CloseAppButton.Name = "CloseAppButton"
-        Me.CloseAppButton.Size = New System.Drawing.Size(75, 23)
-        Me.CloseAppButton.TabIndex = 1
-        Me.CloseAppButton.Text = "Speichern"
-        Me.CloseAppButton.UseVisualStyleBackColor = True
+        Me.SaveButton.Location = New System.Drawing.Point(245, 209)
+        Me.SaveButton.Name = "SaveButton"
+        Me.SaveButton.Size = New System.Drawing.Size(75, 23)
+        Me.SaveButton.TabIndex = 1
+        Me.SaveButton.Text = "Speichern"
+        Me.SaveButton.UseVisualStyleBackColor = True
         '
         'CheckBoxWindowsStart
         '
@@ -161,7 +161,7 @@ Partial Class PopupForm
         '
         'PopupForm
         '
-        Me.AcceptButton = Me.CloseAppButton
+        Me.AcceptButton = Me.SaveButton
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(332, 244)
@@ -177,7 +177,7 @@ Partial Class PopupForm
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.NumericUpDownIntervall)
         Me.Controls.Add(Me.CheckBoxWindowsStart)
-        Me.Controls.Add(Me.CloseAppButton)
+        Me.Controls.Add(Me.SaveButton)
         Me.Controls.Add(Me.CancelFormButton)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
@@ -189,7 +189,7 @@ Partial Class PopupForm
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents CloseAppButton As Button
+    Friend WithEvents SaveButton As Button
     Friend WithEvents CancelFormButton As Button
     Friend WithEvents CheckBoxWindowsStart As CheckBox
     Friend WithEvents NumericUpDownIntervall As NumericUpDown

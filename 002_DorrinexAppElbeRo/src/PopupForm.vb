@@ -18,7 +18,7 @@ Public Class PopupForm
       DialogResult = DialogResult.Cancel
       Close()
    End Sub
-   Private Sub CloseAppButton_Click(sender As Object, e As EventArgs) Handles CloseAppButton.Click
+   Private Sub SaveButton_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
       DialogResult = DialogResult.OK
       Close()
    End Sub

@@ -80,7 +80,7 @@ Public Class ElbeRoTests
                                                        Aktiviere(f)
                                                        SendKeys.Send("{ENTER}")
                                                    Else
-                                                       CType(Feld(f, If(Parameter("KNOPF") = "Speichern", "CloseAppButton", "CancelFormButton")), Button).PerformClick()
+                                                       CType(Feld(f, If(Parameter("KNOPF") = "Speichern", "SaveButton", "CancelFormButton")), Button).PerformClick()
                                                    End If
                                                End Sub)
                    TrayKlick(icon, "Einstellungen")
