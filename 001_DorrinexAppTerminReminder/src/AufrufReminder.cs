@@ -31,7 +31,7 @@ namespace Dorrinex.App.TerminReminder
 		
 		
 		const string appnameHW = "ADHandwerk 2000";
-		const string TeplateHW = "TemplateDB";
+		const string TemplateHW = "TemplateDB";
 		const string DBPfad = "DBPfad";
 		
 		
@@ -52,17 +52,15 @@ namespace Dorrinex.App.TerminReminder
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				Terminerinnerung.DorrinexBeendenEventHandler obj = _TerminReminder_DorrinexBeenden;
-				Terminerinnerung xx = __TerminReminder;
-				if (xx != null)
+				Terminerinnerung.DorrinexBeendenEventHandler handler = _TerminReminder_DorrinexBeenden;
+				if (__TerminReminder != null)
 				{
-					xx.DorrinexBeenden -= obj;
+					__TerminReminder.DorrinexBeenden -= handler;
 				}
 				__TerminReminder = value;
-				xx = __TerminReminder;
-				if (xx != null)
+				if (__TerminReminder != null)
 				{
-					xx.DorrinexBeenden += obj;
+					__TerminReminder.DorrinexBeenden += handler;
 				}
 			}
 		}
@@ -70,7 +68,6 @@ namespace Dorrinex.App.TerminReminder
 		
 		#region "Funktionen"
 		
-		[MethodImpl(MethodImplOptions.NoOptimization | MethodImplOptions.NoInlining)]
 		private static string GetTemplateDB(bool MitSchnellstart = false, bool MitFernPlatz = false)
 		{
 			string result = null;
@@ -84,7 +81,7 @@ namespace Dorrinex.App.TerminReminder
 				if (!MitFernPlatz)
 				{
 					string Beschreibung = "";
-					AppObj.HW.BenutzeroptionenHW.GetSetting(appnameHW, TeplateHW, ref DBPfadTemplateApp, "STANDARD", "", "", ref Beschreibung, true);
+					AppObj.HW.BenutzeroptionenHW.GetSetting(appnameHW, TemplateHW, ref DBPfadTemplateApp, "STANDARD", "", "", ref Beschreibung, true);
 				}
 				// A stored value that still ends in "\REPHW.ADP" (10 characters) is cut back to
 				// its folder and saved again. For example, "C:\R\REPHW.ADP" becomes "C:\R". This
@@ -93,7 +90,7 @@ namespace Dorrinex.App.TerminReminder
 				{
 					DBPfadTemplateApp = DBPfadTemplateApp.Trim();
 					DBPfadTemplateApp = DBPfadTemplateApp.Substring(0, DBPfadTemplateApp.Length - 10);
-					AppObj.HW.BenutzeroptionenHW.SaveSetting(appnameHW, TeplateHW, DBPfadTemplateApp, "STANDARD", "Pfad fÜr MasterReportDB", true);
+					AppObj.HW.BenutzeroptionenHW.SaveSetting(appnameHW, TemplateHW, DBPfadTemplateApp, "STANDARD", "Pfad fÜr MasterReportDB", true);
 				}
 				// A stored folder without Berichtell\Standard.Bel is discarded, so the user is
 				// asked to choose the folder again.
@@ -112,7 +109,7 @@ namespace Dorrinex.App.TerminReminder
 					{
 						// Raising jumps to the catch below, so the method returns an empty string.
 						// The caller treats that as a reason to end the application.
-						Information.Err().Raise(-2147220504, AppObj.Name, "Kein Berichtsverzeichnis eingegeben", null, null);
+						Information.Err().Raise(Constants.vbObjectError + 1000, AppObj.Name, "Kein Berichtsverzeichnis eingegeben", null, null);
 					}
 					else
 					{
@@ -126,12 +123,12 @@ namespace Dorrinex.App.TerminReminder
 							// never persist it.
 							if (!MitFernPlatz)
 							{
-								AppObj.HW.BenutzeroptionenHW.SaveSetting(appnameHW, TeplateHW, DBPfadTemplateApp, "STANDARD", "Pfad fÜr MasterReportDB", true);
+								AppObj.HW.BenutzeroptionenHW.SaveSetting(appnameHW, TemplateHW, DBPfadTemplateApp, "STANDARD", "Pfad fÜr MasterReportDB", true);
 							}
 						}
 						else
 						{
-							Information.Err().Raise(-2147220504, AppObj.Name, "Es existiert kein Berichtsverzeichnis im Verzeichnis: " + strPathReports, null, null);
+							Information.Err().Raise(Constants.vbObjectError + 1000, AppObj.Name, "Es existiert kein Berichtsverzeichnis im Verzeichnis: " + strPathReports, null, null);
 						}
 					}
 				}
@@ -140,8 +137,7 @@ namespace Dorrinex.App.TerminReminder
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
-				FehlerFunktionen.FehlerAuswertung(AppObj.User, ex2, FehlerFunktionen.ADErrorType.criticalErr, "", FehlerFunktionen.ADErrButtonStyle.OKonly, true);
+				FehlerFunktionen.FehlerAuswertung(AppObj.User, ex, FehlerFunktionen.ADErrorType.criticalErr, "", FehlerFunktionen.ADErrButtonStyle.OKonly, true);
 				result = "";
 				ProjectData.ClearProjectError();
 			}
@@ -158,7 +154,6 @@ namespace Dorrinex.App.TerminReminder
 			catch (Exception ex3)
 			{
 				ProjectData.SetProjectError(ex3);
-				Exception ex2 = ex3;
 				ProjectData.ClearProjectError();
 			}
 			return result;
@@ -168,7 +163,6 @@ namespace Dorrinex.App.TerminReminder
 		/// <summary>
 		/// The main entry point for the application.
 		/// </summary>
-		[MethodImpl(MethodImplOptions.NoOptimization | MethodImplOptions.NoInlining)]
 		[STAThread]
 		public static void Main()
 		{
@@ -226,27 +220,24 @@ namespace Dorrinex.App.TerminReminder
 					Strings.Format(DateAndTime.Today.Year, "0000"));
 				System.Windows.Forms.Application.EnableVisualStyles();
 				
-				var XX = new ReminderEinstellungen();
+				var Einstellungen = new ReminderEinstellungen();
 				// If the reminder settings cannot be read, the application ends without starting
 				// the reminder.
-				if (XX.Lesen())
+				if (Einstellungen.Lesen())
 				{
+					if (Einstellungen.Supportmodus)
 					{
-						var withBlock = XX;
-						if (withBlock.Supportmodus)
-						{
-							Interaction.MsgBox("Supportmodus aktiv");
-						}
-						// The user, password, server and database all come from the saved reminder
-						// settings, not from an interactive login.
-						AppObj.User = withBlock.LoginName.ToUpper();
-						AppObj.PasswordHW = withBlock.LoginPwd;
-						AppObj.ServernameHW = withBlock.Server;
-						AppObj.DBName = withBlock.Database;
-						_MyServer = withBlock.Server;
-						_myPassword = withBlock.LoginPwd;
-						_MyUser = withBlock.LoginName.ToUpper();
+						Interaction.MsgBox("Supportmodus aktiv");
 					}
+					// The user, password, server and database all come from the saved reminder
+					// settings, not from an interactive login.
+					AppObj.User = Einstellungen.LoginName.ToUpper();
+					AppObj.PasswordHW = Einstellungen.LoginPwd;
+					AppObj.ServernameHW = Einstellungen.Server;
+					AppObj.DBName = Einstellungen.Database;
+					_MyServer = Einstellungen.Server;
+					_myPassword = Einstellungen.LoginPwd;
+					_MyUser = Einstellungen.LoginName.ToUpper();
 					
 					System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor;
 					AppObj.SQLPassword = _AdiPwd;
@@ -309,12 +300,9 @@ namespace Dorrinex.App.TerminReminder
 					// Assigning through the property subscribes DorrinexBeenden before Start runs,
 					// so an exit request raised during Start is already handled.
 					_TerminReminder = new Terminerinnerung();
+					if (! _TerminReminder.Start(true))
 					{
-						var withBlock = _TerminReminder;
-						if (! withBlock.Start(true))
-						{
-							ProjectData.EndApp();
-						}
+						ProjectData.EndApp();
 					}
 					// The message loop runs without a main form. It ends only through
 					// Application.Exit, either from the DorrinexBeenden handler or from a critical
@@ -330,8 +318,7 @@ namespace Dorrinex.App.TerminReminder
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
-				FehlerFunktionen.FehlerAuswertung("", ex2, FehlerFunktionen.ADErrorType.criticalErr, "", FehlerFunktionen.ADErrButtonStyle.OKonly, true);
+				FehlerFunktionen.FehlerAuswertung("", ex, FehlerFunktionen.ADErrorType.criticalErr, "", FehlerFunktionen.ADErrButtonStyle.OKonly, true);
 				System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default;
 				ProjectData.ClearProjectError();
 			}
@@ -385,8 +372,7 @@ namespace Dorrinex.App.TerminReminder
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception ex2 = ex;
-				FehlerFunktionen.FehlerAuswertung("", ex2, FehlerFunktionen.ADErrorType.criticalErr, "", FehlerFunktionen.ADErrButtonStyle.OKonly, true);
+				FehlerFunktionen.FehlerAuswertung("", ex, FehlerFunktionen.ADErrorType.criticalErr, "", FehlerFunktionen.ADErrButtonStyle.OKonly, true);
 				ProjectData.ClearProjectError();
 			}
 		}
