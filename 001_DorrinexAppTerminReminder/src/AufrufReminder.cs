@@ -250,13 +250,13 @@ namespace Dorrinex.App.TerminReminder
 					// argument is input only.
 					bool[] CopyBack = new bool[] {true, true, false};
 					object[] Args = new object[] {AppObj.User, AppObj.PasswordHW, true};
-					var ObjVal = NewLateBinding.LateGet(Functions.BenutzermanagerObj, null, "PruefeBenutzerUndKennwort", 
+					var Ergebnis = NewLateBinding.LateGet(Functions.BenutzermanagerObj, null, "PruefeBenutzerUndKennwort", 
 						Args, null, null, CopyBack);
 					if (CopyBack[0]) AppObj.User = Conversions.ToString(Args[0]);
 					if (CopyBack[1]) AppObj.PasswordHW = Conversions.ToString(Args[1]);
 					// Only a result equal to false ends the application. Any other value counts as
 					// a successful login.
-					if (Operators.ConditionalCompareObjectEqual(ObjVal, false, false))
+					if (Operators.ConditionalCompareObjectEqual(Ergebnis, false, false))
 					{
 						FehlerFunktionen.FehlerAuswertung("", null, FehlerFunktionen.ADErrorType.Benutzerinformation, "Logindaten sind nicht richtig", FehlerFunktionen.ADErrButtonStyle.OKonly);
 						ProjectData.EndApp();

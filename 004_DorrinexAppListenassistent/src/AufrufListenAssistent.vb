@@ -249,16 +249,16 @@ Module AufrufListenAssistent
 
 
                         'Die ProgramOptionen nachlesen
-                        Dim Dlg As New Base.Com.Allgemein.CheckOptions.CheckOptionsHW
+                        Dim OptionenPruefung As New Base.Com.Allgemein.CheckOptions.CheckOptionsHW
                         If Not AppObj.Schnellstart Then
                             ' Exceptions from CheckOptions are ignored so that options trouble
                             ' does not stop start-up.
                             Try
-                                Dlg.CheckOptions()
+                                OptionenPruefung.CheckOptions()
                             Catch Ex As Exception
 
                             Finally
-                                Dlg = Nothing
+                                OptionenPruefung = Nothing
 
                             End Try
                         End If
