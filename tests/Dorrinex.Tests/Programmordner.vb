@@ -34,6 +34,7 @@ Public Class Programmordner
             Dim ausgabe = p.StandardOutput.ReadToEndAsync()
             Dim fehler = p.StandardError.ReadToEndAsync()
             If Not p.WaitForExit(90000) Then p.Kill()
+            p.WaitForExit()
             Threading.Tasks.Task.WaitAll({ausgabe, fehler}, 5000)
             Return New Ergebnis With {.Code = p.ExitCode, .Ausgabe = (If(ausgabe.IsCompleted, ausgabe.Result, "") & If(fehler.IsCompleted, fehler.Result, "")).Replace(vbCr, "")}
         End Using
